@@ -301,3 +301,14 @@ Public Class EllipticalButton
 
 End Class
 End Namespace
+
+Namespace intoradio
+''' <summary>
+''' EllipticalButton.FlatStyle: Standard draws the two-tone ring, Flat the flat ring that lights up
+''' on hover.
+''' </summary>
+Public Enum Style
+    Standard
+    Flat
+End Enum
+End Namespace

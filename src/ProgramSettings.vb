@@ -169,6 +169,25 @@ Public Class ProgramSettings
         End Set
     End Property
 
+    ''' <summary>
+    ''' Missing or invalid entry becomes False.
+    ''' </summary>
+    Public Shared Property YoutubeKliens() As Boolean
+        Get
+            Dim returnString As String
+            returnString = ini.ReadValue("Settings", "YoutubeKliens")
+            If returnString = "True" Or returnString = "False" Then
+                Return Convert.ToBoolean(Functions.ini.ReadValue("Settings", "YoutubeKliens"))
+            Else
+                Functions.ini.WriteValue("Settings", "YoutubeKliens", "False")
+                Return Convert.ToBoolean(Functions.ini.ReadValue("Settings", "YoutubeKliens"))
+            End If
+        End Get
+        Set(ByVal value As Boolean)
+            Functions.ini.WriteValue("Settings", "YoutubeKliens", value.ToString)
+        End Set
+    End Property
+
 #Region "Ostantí Setting"
 
     ''' <summary>
@@ -267,6 +286,45 @@ Public Class ProgramSettings
         End Get
         Set(ByVal value As String)
             Functions.ini.WriteValue("Other", "YouTubeMelyikPause", value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' A blank entry is replaced by the "YouTubeMusic" folder under the startup folder.
+    ''' </summary>
+    Public Shared Property YoutubeSaveFolder() As String
+        Get
+            Dim returnString As String
+            returnString = ini.ReadValue("Other", "YoutubeSaveFolder")
+            If returnString <> "" Then
+                Return Functions.ini.ReadValue("Other", "YoutubeSaveFolder")
+            Else
+                Functions.ini.WriteValue("Other", "YoutubeSaveFolder", Application.StartupPath & "\" & "YouTubeMusic")
+                Return Functions.ini.ReadValue("Other", "YoutubeSaveFolder")
+            End If
+        End Get
+        Set(ByVal value As String)
+            Functions.ini.WriteValue("Other", "YoutubeSaveFolder", value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The search address that the Keresés page puts the query after. A blank entry resets to the
+    ''' search engine's own address.
+    ''' </summary>
+    Public Shared Property GoogleSearch() As String
+        Get
+            Dim returnString As String
+            returnString = ini.ReadValue("Other", "GoogleSearch")
+            If returnString <> "" Then
+                Return Functions.ini.ReadValue("Other", "GoogleSearch")
+            Else
+                Functions.ini.WriteValue("Other", "GoogleSearch", "https://www.google.hu/search?q=")
+                Return Functions.ini.ReadValue("Other", "GoogleSearch")
+            End If
+        End Get
+        Set(ByVal value As String)
+            Functions.ini.WriteValue("Other", "GoogleSearch", value)
         End Set
     End Property
 

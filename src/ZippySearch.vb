@@ -9,7 +9,7 @@ Public Class ZippySearch
     Dim ListBoxToInvoke As ListBox
     Dim Btn1ToInvoke As Button
     Dim Btn2ToInvoke As Button
-    Public Shared GoogleSearch As String = "https://www.google.hu/search?q="
+    Public Shared GoogleSearch As String = ProgramSettings.GoogleSearch
     Public Shared GoogleStart As Integer = 0
     Public Shared ZippyListbox As New ListBox
     Public Shared keresem As String = ""

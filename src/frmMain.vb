@@ -32,7 +32,7 @@ Partial Public Class frmMain
         End Get
     End Property
 
-    Private WithEvents BS As BuildString
+    Private WithEvents BS As New BuildString
     Dim cmdargs As String
 
     Sub valami1()
@@ -484,7 +484,7 @@ Partial Public Class frmMain
                 Dim s As String = openBox.FileNames(i - 1)
                 ' Takes the text after the last backslash. Example: "C:\m\a.mp3" (length 10),
                 ' reversed index of "\" is 5, so Substring(5) gives "a.mp3".
-                lbox_zene.Items.Add(s.Substring(Len(s) - StrReverse(s).IndexOf("\")) + "   [" + w.DurationString + "]")
+                lbox_zene.Items.Add(s.Substring(Len(s) - StrReverse(s).IndexOf(IO.Path.DirectorySeparatorChar)) + "   [" + w.DurationString + "]")
             Next
         End If
     End Sub
@@ -511,7 +511,7 @@ Partial Public Class frmMain
                 Dim w = New MP3FileInfoReader(aa(i))
                 Dim s As String = aa(i)
                 Dim ss As String = StrReverse(s)
-                Dim pe = s.Substring(Len(s) - ss.IndexOf("\"))
+                Dim pe = s.Substring(Len(s) - ss.IndexOf(IO.Path.DirectorySeparatorChar))
                 Me.Invoke(Sub() lbox_zene.Items.Add(pe + "   [" + w.DurationString + "]"))
             Next
             zenemodosit()
@@ -538,7 +538,7 @@ Partial Public Class frmMain
                     Dim w = New MP3FileInfoReader(aa(i))
                     Dim s As String = aa(i)
                     Dim ss As String = StrReverse(s)
-                    Dim pe = s.Substring(Len(s) - ss.IndexOf("\"))
+                    Dim pe = s.Substring(Len(s) - ss.IndexOf(IO.Path.DirectorySeparatorChar))
                     Me.Invoke(Sub() lbox_zene.Items.Add(pe + "   [" + w.DurationString + "]"))
                 Next
             ElseIf IO.File.Exists(stringg) Then
@@ -546,7 +546,7 @@ Partial Public Class frmMain
                     zenelistbox2.Items.Add(stringg)
                     Dim w = New MP3FileInfoReader(stringg)
                     Dim s As String = stringg
-                    lbox_zene.Items.Add(s.Substring(Len(s) - StrReverse(s).IndexOf("\")) + "   [" + w.DurationString + "]")
+                    lbox_zene.Items.Add(s.Substring(Len(s) - StrReverse(s).IndexOf(IO.Path.DirectorySeparatorChar)) + "   [" + w.DurationString + "]")
                 Catch ex As Exception
 
                 End Try
@@ -871,7 +871,7 @@ Partial Public Class frmMain
         downcab.CancelAsync()
     End Sub
 
-    Public WithEvents downcab As WebClient
+    Public WithEvents downcab As New WebClient
     ''' <summary>
     ''' Raised when the stream ends and also after CancelAsync. e.Cancelled and e.Error are not
     ''' read, so the file is added to the list in either case.

@@ -92,7 +92,7 @@ Public Class frmSettings
                 frmMain.Close()
                 frmMini.Close()
                 If File.Exists(beallitasokhelye) And chk_felujitbeallitasok.Checked = True Then File.Delete(beallitasokhelye)
-                If File.Exists(zenekhelye) And chk_felujitzene.Checked = True Then Directory.Delete(zenekhelye)
+                If File.Exists(zenekhelye) And chk_felujitzene.Checked = True Then File.Delete(zenekhelye)
                 Thread.Sleep(1000)
                 Application.Exit()
                 Application.Exit()
