@@ -9,7 +9,7 @@ dotnet build stubs/WebStandIn/WebStandIn.vbproj
 port=${INTORADIO_PROXY_PORT:-18080}
 mono stubs/WebStandIn/bin/Debug/net48/WebStandIn.exe "$port" &
 trap 'kill $! 2>/dev/null' EXIT
-export http_proxy=http://127.0.0.1:$port PATH=$PWD/stubs/bin:$PATH MONO_IOMAP=all
+export http_proxy=http://127.0.0.1:$port PATH=$PWD/stubs/bin:$PATH MONO_IOMAP=all MONO_PATH=$PWD/src/bin/Debug/net48
 cd src/bin/Debug/net48
 search='GoogleSearch=http://www.google.hu/search?q='
 touch beallitasok.ini

@@ -11,13 +11,14 @@ Namespace Tests
 ''' </summary>
 Public Module Program
     <STAThread>
-    Function Main(ByVal args As String()) As Integer
+    Function Main() As Integer
         Dim futtato As New NUnitTestAssemblyRunner(New DefaultTestAssemblyBuilder())
         Dim beallitas As New Dictionary(Of String, Object) From {
             {NUnit.FrameworkPackageSettings.NumberOfTestWorkers, 0}, {NUnit.FrameworkPackageSettings.RunOnMainThread, True}}
         futtato.Load(Assembly.GetExecutingAssembly(), beallitas)
         Dim szuro As TestFilter = TestFilter.Empty
-        If args.Length > 0 Then szuro = TestFilter.FromXml("<filter><test re=""1"">" & Security.SecurityElement.Escape(args(0)) & "</test></filter>")
+        Dim minta As String = Environment.GetEnvironmentVariable("INTORADIO_TESTS")
+        If minta <> "" Then szuro = TestFilter.FromXml("<filter><test re=""1"">" & Security.SecurityElement.Escape(minta) & "</test></filter>")
         Dim eredmeny As ITestResult = futtato.Run(TestListener.NULL, szuro)
         Kiir(eredmeny)
         Console.WriteLine(eredmeny.PassCount & " passed, " & eredmeny.FailCount & " failed")
@@ -28,6 +29,7 @@ Public Module Program
         If Not eredmeny.HasChildren Then
             Console.WriteLine(eredmeny.ResultState.Status.ToString.ToUpper & " " & eredmeny.FullName)
             If eredmeny.ResultState.Status = TestStatus.Failed Then Console.WriteLine(eredmeny.Message & vbNewLine & eredmeny.StackTrace)
+            If eredmeny.Output <> "" Then Console.Write(eredmeny.Output)
         ElseIf eredmeny.ResultState.Site = FailureSite.SetUp Then
             Console.WriteLine("SETUP FAILED " & eredmeny.FullName & ": " & eredmeny.Message & vbNewLine & eredmeny.StackTrace)
         End If

@@ -35,10 +35,23 @@ Public Module Segito
         End While
         Environment.SetEnvironmentVariable("PATH", Path.Combine(gyoker, "stubs", "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
         Environment.SetEnvironmentVariable("INTORADIO_STANDIN_LOG", Naplofajl)
+        UjBeallitasok()
+        figyelo.Start()
+    End Sub
+
+    ''' <summary>A fresh settings file that points the search at the web stand-in, and no playlist file.</summary>
+    Public Sub UjBeallitasok()
         File.Delete(beallitasokhelye)
         File.Delete(zenekhelye)
         ProgramSettings.GoogleSearch = "http://www.google.hu/search?q="
-        figyelo.Start()
+    End Sub
+
+    ''' <summary>Closes the main form as the user would (its FormClosing runs), so the next Foablak starts it anew.</summary>
+    Public Sub Bezar()
+        Dim f As frmMain = My.MyProject.Forms.frmMain
+        f.Close()
+        My.MyProject.Forms.frmMain = Nothing
+        Var(50)
     End Sub
 
     Public Sub Leallit()
@@ -73,18 +86,32 @@ Public Module Segito
     ''' an empty playlist, the player stopped and the Lista page open.
     ''' </summary>
     Public Function Foablak() As frmMain
+        Dim f As frmMain = Indit()
+        f.lbox_zene.Items.Clear()
+        frmMain.zenelistbox2.Items.Clear()
+        f.radiostream.URL = ""
+        frmMain.veletlenszeru = False
+        frmMain.ytpause = False
+        f.zenemodosit()
+        DesignerFunctions.btn_lista()
+        Var(50)
+        Torol()
+        Return f
+    End Function
+
+    ''' <summary>The mini player as the program uses it (My.Forms' default instance).</summary>
+    Public Function Mini() As frmMini
+        Return My.MyProject.Forms.frmMini
+    End Function
+
+    ''' <summary>The main form shown as the program starts it (its Load runs on the first show).</summary>
+    Public Function Indit() As frmMain
         Dim f As frmMain = My.MyProject.Forms.frmMain
         If Not f.Visible Then
             f.WindowState = FormWindowState.Normal
             f.Show()
         End If
-        f.lbox_zene.Items.Clear()
-        frmMain.zenelistbox2.Items.Clear()
-        f.radiostream.URL = ""
-        f.zenemodosit()
-        DesignerFunctions.btn_lista()
         Var(50)
-        Torol()
         Return f
     End Function
 
@@ -145,13 +172,17 @@ Public Module Segito
     End Sub
 
     Private Sub figyelo_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles figyelo.Tick
+        ' A dialog is hidden, not disposed, when it closes; shown again, it is a new window to answer.
+        kezelt.RemoveWhere(Function(x) x.IsDisposed OrElse Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse kezelt.Contains(f) Then Continue For
             kezelt.Add(f)
             Dim szoveg As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If szoveg IsNot Nothing Then Uzenetek.Add(CStr(szoveg.GetValue(f)))
             If kezelok.Count > 0 Then
-                kezelok.Dequeue()(f)
+                ' Posted, not run inside this tick, so a window that the handler opens is answered too.
+                Dim kezelo As Action(Of Form) = kezelok.Dequeue()
+                f.BeginInvoke(Sub() kezelo(f))
             ElseIf szoveg IsNot Nothing Then
                 f.DialogResult = DialogResult.Cancel
             End If
@@ -191,6 +222,16 @@ Public Module Kattintas
         Else
             elem.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(elem, {EventArgs.Empty})
         End If
+        Var(30)
+    End Sub
+End Module
+End Namespace
+
+Namespace Tests
+Public Module Eger
+    ''' <summary>Raises a control's mouse event (OnMouseDown, OnMouseMove, …) with the left button.</summary>
+    Public Sub Egeresemeny(ByVal elem As Control, ByVal esemeny As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal gomb As MouseButtons = MouseButtons.Left)
+        elem.GetType().GetMethod("On" & esemeny, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(elem, {New MouseEventArgs(gomb, 1, x, y, 0)})
         Var(30)
     End Sub
 End Module

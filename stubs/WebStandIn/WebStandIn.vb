@@ -1,7 +1,8 @@
 ' STAND-IN web server. This machine reaches no web site, so the program's http:// requests are sent
 ' here as a proxy (http_proxy=http://127.0.0.1:PORT). It binds 127.0.0.1 only and answers from its
 ' own folder of files (web/ beside this file, or the folder given):
-'   site/<host>/<path>          any http:// address, e.g. the update server's files and thumbnails;
+'   site/<host>/<path>          any http:// address, e.g. the update server's files (update.exe is
+'                               the build of stubs/UpdateStandIn) and the thumbnails;
 '                               a file under a /live/ path is sent slowly and looped, like a radio
 '                               stream, for at most 60 seconds
 '   /search?q=…&start=N         a search engine: ten results a page linking (/url?q=…) to the file
