@@ -1,6 +1,6 @@
 Namespace intoradio
 ''' <summary>
-''' Reads an audio file's length from the file itself. A file that cannot be read gets 0:00, so the
+''' Reads an audio file's length from the file itself, to the nearest second. A file that cannot be read gets 0:00, so the
 ''' caller can go on adding the rest.
 ''' </summary>
 Public Class MP3FileInfoReader
@@ -9,7 +9,7 @@ Public Class MP3FileInfoReader
     Public Sub New(ByVal path As String)
         Try
             Using f As TagLib.File = TagLib.File.Create(path)
-                hossz = f.Properties.Duration
+                hossz = TimeSpan.FromSeconds(Math.Round(f.Properties.Duration.TotalSeconds))
             End Using
         Catch ex As Exception
             hossz = TimeSpan.Zero

@@ -22,7 +22,9 @@ Public Module Program
         Dim eredmeny As ITestResult = futtato.Run(TestListener.NULL, szuro)
         Kiir(eredmeny)
         Console.WriteLine(eredmeny.PassCount & " passed, " & eredmeny.FailCount & " failed")
-        Return If(eredmeny.FailCount = 0 AndAlso eredmeny.PassCount > 0, 0, 1)
+        ' Ends here: Mono's Windows Forms can fail while it tears the remaining forms down.
+        Environment.Exit(If(eredmeny.FailCount = 0 AndAlso eredmeny.PassCount > 0, 0, 1))
+        Return 0
     End Function
 
     Private Sub Kiir(ByVal eredmeny As ITestResult)

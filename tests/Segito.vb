@@ -192,7 +192,7 @@ Public Module Segito
     ''' <summary>A short sine tone of the given length as an audio file made by ffmpeg.</summary>
     Public Function Hang(ByVal nev As String, ByVal masodperc As Integer) As String
         Dim fajl As String = Path.Combine(Tmp, nev)
-        Using p As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-loglevel error -y -f lavfi -i sine=duration=" & masodperc & " -ac 1 -ar 8000 -b:a 16k """ & fajl & """") With {.UseShellExecute = False})
+        Using p As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-loglevel error -y -f lavfi -i sine=duration=" & masodperc & " -ac 1 -ar 22050 -b:a 32k -write_xing 0 """ & fajl & """") With {.UseShellExecute = False})
             p.WaitForExit()
         End Using
         Return fajl
@@ -229,10 +229,15 @@ End Namespace
 
 Namespace Tests
 Public Module Eger
-    ''' <summary>Raises a control's mouse event (OnMouseDown, OnMouseMove, …) with the left button.</summary>
-    Public Sub Egeresemeny(ByVal elem As Control, ByVal esemeny As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal gomb As MouseButtons = MouseButtons.Left)
-        elem.GetType().GetMethod("On" & esemeny, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(elem, {New MouseEventArgs(gomb, 1, x, y, 0)})
+    ''' <summary>Raises a control's event through its On… method with the given arguments.</summary>
+    Public Sub Esemeny(ByVal elem As Control, ByVal nev As String, ByVal e As EventArgs)
+        elem.GetType().GetMethod("On" & nev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(elem, {e})
         Var(30)
+    End Sub
+
+    ''' <summary>Raises a control's mouse event (OnMouseDown, OnMouseMove, …) with the left button.</summary>
+    Public Sub Egeresemeny(ByVal elem As Control, ByVal nev As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal gomb As MouseButtons = MouseButtons.Left)
+        Esemeny(elem, nev, New MouseEventArgs(gomb, 1, x, y, 0))
     End Sub
 End Module
 End Namespace
