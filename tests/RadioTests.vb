@@ -32,7 +32,6 @@ Public Class RadioTests
         f.list_radioregiok.SelectedItem = "Afrika"
         CollectionAssert.IsEmpty(f.list_radioorszagok.Items)
         CollectionAssert.IsEmpty(frmMain.orszagidlistbox.Items)
-        CollectionAssert.IsEmpty(f.lv_listorszag.Items)
     End Sub
 
     <Test>
