@@ -216,13 +216,13 @@ End Namespace
 Namespace Tests
 Public Module Kattintas
     ''' <summary>Clicks a control or a menu item as the mouse would (its OnClick).</summary>
-    Public Sub Kattint(ByVal elem As Object)
+    Public Sub Kattint(ByVal elem As Object, Optional ByVal futtat As Boolean = True)
         If TypeOf elem Is ToolStripItem Then
             CType(elem, ToolStripItem).PerformClick()
         Else
             elem.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(elem, {EventArgs.Empty})
         End If
-        Var(30)
+        If futtat Then Var(30)
     End Sub
 End Module
 End Namespace
