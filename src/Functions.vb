@@ -63,21 +63,29 @@ Public Module Functions
 
     ''' <summary>
     ''' Compares the newest version on the update server with the program's. A newer one is
-    ''' downloaded as update.exe into the startup folder and started, and the program closes: at once
-    ''' when automatic install is on, else when the user agrees. Only a manual check (kezi) says that
-    ''' there is nothing newer or that the check failed.
+    ''' downloaded and saved as update.exe in the startup folder, started, and the program closes: at
+    ''' once when automatic install is on, else when the user agrees. The download finishes after
+    ''' the caller returns, so the start's removal of an old update.exe comes first. Only a manual
+    ''' check (kezi) says that there is nothing newer or that the check failed.
     ''' </summary>
     Public Sub checkupdates(ByVal kezi As Boolean)
         Try
             Dim legujabb As New Version(WebReq(frissiteshelye & "version.txt").Trim)
             If legujabb > New Version(Application.ProductVersion) Then
                 If ProgramSettings.AutoUpdateInstall OrElse MessageBox.Show("Új verzió érhető el: " & legujabb.ToString & ". Letöltöd és telepíted?", "IntoRadio", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
-                    Dim hely As String = Path.Combine(Application.StartupPath, "update.exe")
-                    Using wc As New WebClient
-                        wc.DownloadFile(frissiteshelye & "update.exe", hely)
-                    End Using
-                    Process.Start(hely)
-                    Application.Exit()
+                    Dim wc As New WebClient
+                    AddHandler wc.DownloadDataCompleted, Sub(sender As Object, e As DownloadDataCompletedEventArgs)
+                                                             Try
+                                                                 If e.Error IsNot Nothing Then Throw e.Error
+                                                                 Dim hely As String = Path.Combine(Application.StartupPath, "update.exe")
+                                                                 File.WriteAllBytes(hely, e.Result)
+                                                                 Process.Start(hely)
+                                                                 Application.Exit()
+                                                             Catch ex As Exception
+                                                                 If kezi Then MessageBox.Show("Hiba: " & ex.Message, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                                             End Try
+                                                         End Sub
+                    wc.DownloadDataAsync(New Uri(frissiteshelye & "update.exe"))
                 End If
             ElseIf kezi Then
                 MessageBox.Show("Nincs újabb verzió, a legfrissebbet használod!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -22,10 +22,15 @@ Public Module Program
         Dim eredmeny As ITestResult = futtato.Run(TestListener.NULL, szuro)
         Kiir(eredmeny)
         Console.WriteLine(eredmeny.PassCount & " passed, " & eredmeny.FailCount & " failed")
-        ' Ends here: Mono's Windows Forms can fail while it tears the remaining forms down.
-        Environment.Exit(If(eredmeny.FailCount = 0 AndAlso eredmeny.PassCount > 0, 0, 1))
+        ' Ends the process at once: Mono's Windows Forms can fail while it finalizes the forms left.
+        Console.Out.Flush()
+        KilepAzonnal(If(eredmeny.FailCount = 0 AndAlso eredmeny.PassCount > 0, 0, 1))
         Return 0
     End Function
+
+    <Runtime.InteropServices.DllImport("libc", EntryPoint:="_exit")>
+    Private Sub KilepAzonnal(ByVal kod As Integer)
+    End Sub
 
     Private Sub Kiir(ByVal eredmeny As ITestResult)
         If Not eredmeny.HasChildren Then

@@ -69,7 +69,7 @@ Public Class RadioTests
         Dim fajl As String = Path.Combine(mappa, "Felvetel4.mp3")
         Assert.IsTrue(Amig(Function() File.Exists(fajl) AndAlso New FileInfo(fajl).Length > 8192), "a stream a fájlba kerül")
         Kattint(f.btn_stoprecord)
-        Assert.IsTrue(Amig(Function() Not f.btn_stoprecord.Visible))
+        Assert.IsTrue(Amig(Function() Not f.btn_stoprecord.Visible AndAlso Uzenetek.Count > 0))
         CollectionAssert.AreEqual({"Felvetel4.mp3"}, f.lbox_zene.Items)
         Assert.AreEqual(fajl, Path.GetFullPath(CStr(frmMain.zenelistbox2.Items(0)).Replace("\", "/")))
         CollectionAssert.AreEqual({"A felvétel sikeresen mentésre került, amelyet hozzáadtunk a zenékhez is!"}, Uzenetek)

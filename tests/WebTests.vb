@@ -76,8 +76,8 @@ Public Class WebTests
         Assert.IsFalse(f.IsDisposed)
         Valasz(DialogResult.Yes)
         Kattint(f.ttip_frissites)
-        Assert.IsTrue(File.Exists(Path.Combine(Mappa, "update.exe")))
         Assert.IsTrue(Amig(Function() Naplo().Contains("update.exe")), "az update.exe elindul")
+        Assert.IsTrue(File.Exists(Path.Combine(Mappa, "update.exe")))
         Assert.IsTrue(f.IsDisposed, "a program bezárul")
         Indit()
         Assert.IsFalse(File.Exists(Path.Combine(Mappa, "update.exe")), "az indulás törli")
@@ -92,8 +92,8 @@ Public Class WebTests
         Torol()
         f = Indit()
         Assert.IsTrue(Amig(Function() Naplo().Contains("update.exe")), "az update.exe elindul")
+        Assert.IsTrue(Amig(Function() f.IsDisposed), "a program bezárul")
         CollectionAssert.IsEmpty(Uzenetek)
-        Bezar()
     End Sub
 
     <Test>
