@@ -112,8 +112,11 @@ Partial Public Class frmMain
             ' the mini player. The update check only runs on a start without arguments.
             valami = My.Application.CommandLineArgs.Item(0).ToString
             radiostream.URL = valami
-            Hide()
-            frmMini.Show()
+            ' Deferred until the form is shown: a form cannot hide itself in its own Load.
+            BeginInvoke(New MethodInvoker(Sub()
+                                              Hide()
+                                              frmMini.Show()
+                                          End Sub))
         Catch ex As Exception
             frmMini.Show()
             frmMini.Hide()

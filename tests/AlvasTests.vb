@@ -73,7 +73,7 @@ Public Class AlvasTests
     End Sub
 
     <Test>
-    Public Sub Argumentummal_inditva_lejatssza_az_argumentumot()
+    Public Sub Argumentummal_inditva_lejatssza_es_a_mini_lejatszot_mutatja()
         Dim dal As String = Hang("arg.mp3", 10)
         Bezar()
         Dim beallitas As Reflection.PropertyInfo = GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -82,6 +82,7 @@ Public Class AlvasTests
             Dim f As frmMain = Indit()
             Assert.AreEqual(dal, f.radiostream.URL)
             Assert.AreEqual(WMPLib.WMPPlayState.wmppsPlaying, f.radiostream.playState)
+            Assert.IsTrue(Amig(Function() Mini.Visible AndAlso Not f.Visible), Mini.Visible & " " & f.Visible)
         Finally
             beallitas.SetValue(My.MyProject.Application, New ReadOnlyCollection(Of String)(New String() {}))
             Bezar()
