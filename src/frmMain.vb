@@ -485,7 +485,7 @@ Partial Public Class frmMain
                 zenelistbox2.Items.Add(openBox.FileNames(i - 1))
                 Dim w = New MP3FileInfoReader(openBox.FileNames(i - 1))
                 Dim s As String = openBox.FileNames(i - 1)
-                ' Takes the text after the last backslash. Example: "C:\m\a.mp3" (length 10),
+                ' Takes the text after the last path separator. Example: "C:\m\a.mp3" (length 10),
                 ' reversed index of "\" is 5, so Substring(5) gives "a.mp3".
                 lbox_zene.Items.Add(s.Substring(Len(s) - StrReverse(s).IndexOf(IO.Path.DirectorySeparatorChar)) + "   [" + w.DurationString + "]")
             Next
