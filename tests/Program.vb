@@ -5,8 +5,8 @@ Imports NUnit.Framework.Internal
 
 Namespace Tests
 ''' <summary>
-''' Runs the tests in this process on its main thread, where the forms live, and prints the
-''' failures and a closing "N passed, N failed" line. An argument runs only the tests whose full
+''' Runs the tests in this process on its main thread, where the forms live, prints each result as
+''' the test ends (with its failure) and a closing "N passed, N failed" line. An argument runs only the tests whose full
 ''' name holds it.
 ''' </summary>
 Public Module Program
@@ -19,8 +19,7 @@ Public Module Program
         Dim szuro As TestFilter = TestFilter.Empty
         Dim minta As String = Environment.GetEnvironmentVariable("INTORADIO_TESTS")
         If minta <> "" Then szuro = TestFilter.FromXml("<filter><test re=""1"">" & Security.SecurityElement.Escape(minta) & "</test></filter>")
-        Dim eredmeny As ITestResult = futtato.Run(TestListener.NULL, szuro)
-        Kiir(eredmeny)
+        Dim eredmeny As ITestResult = futtato.Run(New Kiiro(), szuro)
         Console.WriteLine(eredmeny.PassCount & " passed, " & eredmeny.FailCount & " failed")
         ' Ends the process at once: Mono's Windows Forms can fail while it finalizes the forms left.
         Console.Out.Flush()
@@ -31,8 +30,13 @@ Public Module Program
     <Runtime.InteropServices.DllImport("libc", EntryPoint:="_exit")>
     Private Sub KilepAzonnal(ByVal kod As Integer)
     End Sub
+End Module
 
-    Private Sub Kiir(ByVal eredmeny As ITestResult)
+''' <summary>Prints each test's result when it ends, so a run that stops shows where.</summary>
+Friend Class Kiiro
+    Implements ITestListener
+
+    Public Sub TestFinished(ByVal eredmeny As ITestResult) Implements ITestListener.TestFinished
         If Not eredmeny.HasChildren Then
             Console.WriteLine(eredmeny.ResultState.Status.ToString.ToUpper & " " & eredmeny.FullName)
             If eredmeny.ResultState.Status = TestStatus.Failed Then Console.WriteLine(eredmeny.Message & vbNewLine & eredmeny.StackTrace)
@@ -40,9 +44,16 @@ Public Module Program
         ElseIf eredmeny.ResultState.Site = FailureSite.SetUp Then
             Console.WriteLine("SETUP FAILED " & eredmeny.FullName & ": " & eredmeny.Message & vbNewLine & eredmeny.StackTrace)
         End If
-        For Each gyerek As ITestResult In eredmeny.Children
-            Kiir(gyerek)
-        Next
+        Console.Out.Flush()
     End Sub
-End Module
+
+    Public Sub TestStarted(ByVal test As ITest) Implements ITestListener.TestStarted
+    End Sub
+
+    Public Sub TestOutput(ByVal output As TestOutput) Implements ITestListener.TestOutput
+    End Sub
+
+    Public Sub SendMessage(ByVal message As TestMessage) Implements ITestListener.SendMessage
+    End Sub
+End Class
 End Namespace

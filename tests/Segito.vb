@@ -29,6 +29,9 @@ Public Module Segito
         webSzerver = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Mappa, "WebStandIn.exe") & """ " & port & " """ & Web & """ 1800") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         webSzerver.StandardOutput.ReadLine()
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
+        ' A no_proxy from the caller's environment would send the requests past the stand-in.
+        Environment.SetEnvironmentVariable("no_proxy", Nothing)
+        Environment.SetEnvironmentVariable("NO_PROXY", Nothing)
         Dim gyoker As String = Mappa
         While Not Directory.Exists(Path.Combine(gyoker, "stubs", "bin"))
             gyoker = Path.GetDirectoryName(gyoker)
