@@ -35,16 +35,18 @@ End Module
 ''' <summary>Prints each test's result when it ends, so a run that stops shows where.</summary>
 Friend Class Kiiro
     Implements ITestListener
+    ' The console as it was before the run: NUnit captures Console.Out while a test runs.
+    Private ReadOnly ki As IO.TextWriter = Console.Out
 
     Public Sub TestFinished(ByVal eredmeny As ITestResult) Implements ITestListener.TestFinished
         If Not eredmeny.HasChildren Then
-            Console.WriteLine(eredmeny.ResultState.Status.ToString.ToUpper & " " & eredmeny.FullName)
-            If eredmeny.ResultState.Status = TestStatus.Failed Then Console.WriteLine(eredmeny.Message & vbNewLine & eredmeny.StackTrace)
-            If eredmeny.Output <> "" Then Console.Write(eredmeny.Output)
+            ki.WriteLine(eredmeny.ResultState.Status.ToString.ToUpper & " " & eredmeny.FullName)
+            If eredmeny.ResultState.Status = TestStatus.Failed Then ki.WriteLine(eredmeny.Message & vbNewLine & eredmeny.StackTrace)
+            If eredmeny.Output <> "" Then ki.Write(eredmeny.Output)
         ElseIf eredmeny.ResultState.Site = FailureSite.SetUp Then
-            Console.WriteLine("SETUP FAILED " & eredmeny.FullName & ": " & eredmeny.Message & vbNewLine & eredmeny.StackTrace)
+            ki.WriteLine("SETUP FAILED " & eredmeny.FullName & ": " & eredmeny.Message & vbNewLine & eredmeny.StackTrace)
         End If
-        Console.Out.Flush()
+        ki.Flush()
     End Sub
 
     Public Sub TestStarted(ByVal test As ITest) Implements ITestListener.TestStarted
