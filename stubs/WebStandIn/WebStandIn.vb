@@ -90,10 +90,11 @@ Module WebStandIn
     Private Sub Valaszol(ByVal folyam As Stream, ByVal cim As Uri)
         Dim reszek As String() = cim.AbsolutePath.Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
         Dim n As Integer
+        Dim fajlok As String() = Mediak()
         If cim.AbsolutePath = "/search" Then
             Kuld(folyam, "text/html", Encoding.UTF8.GetBytes(Talalatok(cim)))
-        ElseIf cim.Host.EndsWith(".zippyshare.com") AndAlso reszek.Length >= 3 AndAlso Integer.TryParse(reszek(1), n) AndAlso n >= 1 AndAlso n <= Mediak().Length Then
-            Dim media As String = Mediak()(n - 1)
+        ElseIf cim.Host.EndsWith(".zippyshare.com") AndAlso reszek.Length >= 3 AndAlso Integer.TryParse(reszek(1), n) AndAlso n >= 1 AndAlso n <= fajlok.Length Then
+            Dim media As String = fajlok(n - 1)
             If reszek(0) = "v" Then
                 Kuld(folyam, "text/html", Encoding.UTF8.GetBytes("<html><head><title>Zippyshare.com - " & Kodol(Path.GetFileName(media)) &
                     "</title></head><body><font style=""font-size: 13px;"">" & Kodol(Path.GetFileName(media)) & "</font><br>" &
@@ -121,13 +122,14 @@ Module WebStandIn
         Dim kerdes As String = Parameter(cim, "q")
         Dim kezdet As Integer
         Integer.TryParse(Parameter(cim, "start"), kezdet)
+        Dim fajlok As String() = Mediak()
         Dim talalt As New List(Of Integer)
-        For i As Integer = 0 To Mediak().Length - 1
-            If Illik(Path.GetFileName(Mediak()(i)), kerdes) Then talalt.Add(i + 1)
+        For i As Integer = 0 To fajlok.Length - 1
+            If Illik(Path.GetFileName(fajlok(i)), kerdes) Then talalt.Add(i + 1)
         Next
         Dim html As New StringBuilder("<html><head><title>" & Kodol(kerdes) & "</title></head><body>")
         For Each n As Integer In talalt.Skip(kezdet).Take(10)
-            html.Append("<div><a href=""/url?q=http://www" & (n Mod 50) & ".zippyshare.com/v/" & n & "/file.html&amp;sa=U"">" & Kodol(Path.GetFileName(Mediak()(n - 1))) & "</a></div>")
+            html.Append("<div><a href=""/url?q=http://www" & (n Mod 50) & ".zippyshare.com/v/" & n & "/file.html&amp;sa=U"">" & Kodol(Path.GetFileName(fajlok(n - 1))) & "</a></div>")
         Next
         If talalt.Count > kezdet + 10 Then
             html.Append("<a href=""/search?q=" & Uri.EscapeDataString(kerdes) & "&amp;start=" & (kezdet + 10) & """>Következő</a>")
