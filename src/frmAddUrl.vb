@@ -13,7 +13,7 @@ Public Class frmAddUrl
             ' A share page link becomes its direct audio link, e.g. .../v/abc/file.html to
             ' .../musicHQ/abc/0/file.mp3.
             If TextBox2.Text.Contains(".zippyshare.com/v/") Then
-                frmMain.zenelistbox2.Items.Add(TextBox2.Text.Replace("v/", "musicHQ/").Replace("/file.html", "/0/file.mp3"))
+                frmMain.zenelistbox2.Items.Add(TextBox2.Text.Replace("/v/", "/musicHQ/").Replace("/file.html", "/0/file.mp3"))
             Else
                 frmMain.zenelistbox2.Items.Add(TextBox2.Text)
             End If

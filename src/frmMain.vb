@@ -429,7 +429,7 @@ Partial Public Class frmMain
                 ' the item so the context menu acts on it.
                 Dim I As Integer = lbox_zene.IndexFromPoint(New Point(e.X, e.Y))
                 If I >= 0 Then
-                    lbox_zene.SelectedItem = lbox_zene.Items(I)
+                    lbox_zene.SelectedIndex = I
                     zenelistbox2.SelectedIndex = lbox_zene.SelectedIndex
                 End If
 
@@ -555,6 +555,7 @@ Partial Public Class frmMain
                 End Try
             End If
         Next
+        zenemodosit()
     End Sub
 
     Private Sub ListBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbox_zene.DragEnter
@@ -775,6 +776,7 @@ Partial Public Class frmMain
                         zenelistbox2.Items.RemoveAt(lbox_zene.SelectedIndices(x))
                         lbox_zene.Items.RemoveAt(lbox_zene.SelectedIndices(x))
                     Next
+                    zenemodosit()
                     MessageBox.Show("A fájl sikeresen törölve lett!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     MessageBox.Show("Hiba:" + ex.Message, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -884,6 +886,7 @@ Partial Public Class frmMain
             btn_stoprecord.Visible = False
             zenelistbox2.Items.Add(felvfajl)
             lbox_zene.Items.Add(felvfajl.Substring(Len(felvfajl) - StrReverse(felvfajl).IndexOf("\")))
+            zenemodosit()
             MessageBox.Show("A felvétel sikeresen mentésre került, amelyet hozzáadtunk a zenékhez is!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show("A felvétel sikertelen volt! A stream szerver nem támogatja a felvételt!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -21,6 +21,20 @@ Public Class ListaTests
         Var(20)
     End Sub
 
+    ''' <summary>Right-clicks the entry at the index, as before opening the playlist's menu.</summary>
+    Private Sub Jobbklikk(ByVal index As Integer)
+        Dim sor As Drawing.Rectangle = f.lbox_zene.GetItemRectangle(index)
+        Egeresemeny(f.lbox_zene, "MouseDown", sor.X + 5, sor.Y + sor.Height \ 2, MouseButtons.Right)
+    End Sub
+
+    ''' <summary>Closing with X asks about the unsaved list; the answer No keeps the program open.</summary>
+    Private Sub Mentetlen_listat_kerdez()
+        Valasz(DialogResult.No)
+        Kattint(f.btn_bezaras)
+        Assert.AreEqual("Zenék listája nincs mentve, biztos bezárod?", Uzenetek.LastOrDefault)
+        Assert.IsFalse(f.IsDisposed)
+    End Sub
+
     <Test>
     Public Sub Fajlok_mappa_es_behuzas_hozzaadasa_a_hosszukkal()
         Dim a As String = Hang("a.mp3", 2), b As String = Hang("b.mp3", 3)
@@ -39,15 +53,17 @@ Public Class ListaTests
         CollectionAssert.AreEquivalent({"c.mp3   [0:02]", "rossz.mp3   [0:00]"}, f.lbox_zene.Items.Cast(Of String).Skip(2))
 
         Dim d As String = Hang("d.mp3", 1)
+        f.mentettezene()
         Esemeny(f.lbox_zene, "DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {d, mappa}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Assert.AreEqual(7, f.lbox_zene.Items.Count)
         Assert.AreEqual("d.mp3   [0:01]", f.lbox_zene.Items(4))
         CollectionAssert.AreEqual(f.lbox_zene.Items.Cast(Of String).Select(Function(x) x.Split(" "c)(0)), frmMain.zenelistbox2.Items.Cast(Of String).Select(Function(x) Path.GetFileName(x)))
+        Mentetlen_listat_kerdez()
     End Sub
 
     <Test>
     Public Sub URL_hozzaadasa_nevvel_ures_mezo_es_fajlmegoszto_link()
-        For Each adat As String() In {New String() {"", "http://stream.radio.example/live/wien.mp3"}, New String() {"Wien", "http://stream.radio.example/live/wien.mp3"}, New String() {"Zippy", "http://www12.zippyshare.com/v/3/file.html"}}
+        For Each adat As String() In {New String() {"", "http://stream.radio.example/live/wien.mp3"}, New String() {"Wien", "http://stream.radio.example/live/wien.mp3"}, New String() {"Zippy", "http://www12.zippyshare.com/v/Dv/file.html"}}
             Ablak(Sub(a)
                       Dim u As frmAddUrl = a
                       u.TextBox1.Text = adat(0)
@@ -59,7 +75,7 @@ Public Class ListaTests
         Next
         CollectionAssert.AreEqual({"Üres mező nem adható hozzá!"}, Uzenetek)
         CollectionAssert.AreEqual({"Wien", "Zippy"}, f.lbox_zene.Items)
-        CollectionAssert.AreEqual({"http://stream.radio.example/live/wien.mp3", "http://www12.zippyshare.com/musicHQ/3/0/file.mp3"}, frmMain.zenelistbox2.Items)
+        CollectionAssert.AreEqual({"http://stream.radio.example/live/wien.mp3", "http://www12.zippyshare.com/musicHQ/Dv/0/file.mp3"}, frmMain.zenelistbox2.Items)
     End Sub
 
     <Test>
@@ -180,23 +196,30 @@ Public Class ListaTests
 
     <Test>
     Public Sub Fajl_torlese_es_a_tartalmazo_mappa_megnyitasa()
+        ' Two entries of the same name from two folders: the right-click picks the second.
         Dim a As String = Hang("torlendo.mp3", 30)
-        Lista(a, "http://stream.radio.example/live/wien.mp3")
-        Kijelol(0)
+        Dim elso As String = Path.Combine(Tmp, "elso", "torlendo.mp3")
+        Directory.CreateDirectory(Path.GetDirectoryName(elso))
+        File.Copy(a, elso, True)
+        Lista(elso, a, "http://stream.radio.example/live/wien.mp3")
+        f.mentettezene()
+        Jobbklikk(1)
         Kattint(f.FájltTartalmazóMappaMegnyitásaToolStripMenuItem)
         Assert.IsTrue(Amig(Function() Naplo().Contains("explorer.exe /select," & a)), Naplo())
-        Kijelol(1)
+        Kijelol(2)
         Kattint(f.FájltTartalmazóMappaMegnyitásaToolStripMenuItem)
         CollectionAssert.AreEqual({"A kiválasztott sor rádió URL-t tartalmaz vagy a fájl már nem létezik!"}, Uzenetek)
 
-        Kijelol(0)
+        Jobbklikk(1)
         Kattint(f.btn_play)
         Valasz(DialogResult.Yes)
         Kattint(f.FájlTörléseToolStripMenuItem)
         Assert.IsFalse(File.Exists(a))
+        Assert.IsTrue(File.Exists(elso))
         Assert.AreNotEqual(WMPLib.WMPPlayState.wmppsPlaying, f.radiostream.playState)
-        CollectionAssert.AreEqual({"http://stream.radio.example/live/wien.mp3"}, frmMain.zenelistbox2.Items)
+        CollectionAssert.AreEqual({elso, "http://stream.radio.example/live/wien.mp3"}, frmMain.zenelistbox2.Items)
         Assert.AreEqual("A fájl sikeresen törölve lett!", Uzenetek.Last)
+        Mentetlen_listat_kerdez()
     End Sub
 
     <Test>

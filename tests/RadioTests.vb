@@ -62,17 +62,27 @@ Public Class RadioTests
         Dim mappa As String = Path.Combine(Tmp, "felvetel")
         ProgramSettings.RadioSaveFolder = mappa
         ProgramSettings.RadioRecordNumber = "4"
-        Allomas("Ausztria", 0)
-        Kattint(f.RádióFelvételToolStripMenuItem)
-        Assert.IsTrue(f.btn_stoprecord.Visible)
-        Assert.AreEqual("5", ProgramSettings.RadioRecordNumber)
-        Dim fajl As String = Path.Combine(mappa, "Felvetel4.mp3")
-        Assert.IsTrue(Amig(Function() File.Exists(fajl) AndAlso New FileInfo(fajl).Length > 8192), "a stream a fájlba kerül")
-        Kattint(f.btn_stoprecord)
-        Assert.IsTrue(Amig(Function() Not f.btn_stoprecord.Visible AndAlso Uzenetek.Count > 0))
-        CollectionAssert.AreEqual({"Felvetel4.mp3"}, f.lbox_zene.Items)
-        Assert.AreEqual(fajl, Path.GetFullPath(CStr(frmMain.zenelistbox2.Items(0)).Replace("\", "/")))
-        CollectionAssert.AreEqual({"A felvétel sikeresen mentésre került, amelyet hozzáadtunk a zenékhez is!"}, Uzenetek)
+        f.mentettezene()
+        ' Duna Jazz's address ends in ";*.nsv", which a stream server passes over.
+        For Each adat As Object() In {New Object() {"Ausztria", 0, "Felvetel4.mp3"}, New Object() {"Magyarország", 1, "Felvetel5.mp3"}}
+            Torol()
+            Allomas(CStr(adat(0)), CInt(adat(1)))
+            Kattint(f.RádióFelvételToolStripMenuItem)
+            Assert.IsTrue(f.btn_stoprecord.Visible)
+            Dim fajl As String = Path.Combine(mappa, CStr(adat(2)))
+            Assert.IsTrue(Amig(Function() File.Exists(fajl) AndAlso New FileInfo(fajl).Length > 8192), "a stream a fájlba kerül: " & fajl)
+            Kattint(f.btn_stoprecord)
+            Assert.IsTrue(Amig(Function() Not f.btn_stoprecord.Visible AndAlso Uzenetek.Count > 0))
+            Dim utolso As Integer = f.lbox_zene.Items.Count - 1
+            Assert.AreEqual(adat(2), f.lbox_zene.Items(utolso))
+            Assert.AreEqual(fajl, Path.GetFullPath(CStr(frmMain.zenelistbox2.Items(utolso)).Replace("\", "/")))
+            CollectionAssert.AreEqual({"A felvétel sikeresen mentésre került, amelyet hozzáadtunk a zenékhez is!"}, Uzenetek)
+        Next
+        Assert.AreEqual("6", ProgramSettings.RadioRecordNumber)
+        Valasz(DialogResult.No)
+        Kattint(f.btn_bezaras)
+        Assert.AreEqual("Zenék listája nincs mentve, biztos bezárod?", Uzenetek.Last)
+        Assert.IsFalse(f.IsDisposed)
     End Sub
 End Class
 End Namespace

@@ -4,7 +4,7 @@
 '   site/<host>/<path>          any http:// address, e.g. the update server's files (update.exe is
 '                               the build of stubs/UpdateStandIn) and the thumbnails;
 '                               a file under a /live/ path is sent slowly and looped, like a radio
-'                               stream, for at most 60 seconds
+'                               stream, for at most 60 seconds, whatever follows ";" in its path
 '   /search?q=…&start=N         a search engine: ten results a page linking (/url?q=…) to the file
 '                               host's pages of the media files whose names hold every query word
 '   *.zippyshare.com            the file host: /v/<n>/file.html is the page of media file n (its
@@ -107,7 +107,8 @@ Module WebStandIn
         ElseIf cim.Host = "gdata.youtube.com" AndAlso cim.AbsolutePath.StartsWith("/feeds/api/videos") Then
             Kuld(folyam, "application/atom+xml", Encoding.UTF8.GetBytes(Feed(cim)))
         Else
-            Dim fajl As String = Path.Combine(gyoker, "site", cim.Host, Uri.UnescapeDataString(cim.AbsolutePath.TrimStart("/"c)))
+            Dim utvonal As String = If(cim.AbsolutePath.Contains("/live/"), cim.AbsolutePath.Split(";"c)(0), cim.AbsolutePath)
+            Dim fajl As String = Path.Combine(gyoker, "site", cim.Host, Uri.UnescapeDataString(utvonal.TrimStart("/"c)))
             If Not File.Exists(fajl) Then
                 Nincs(folyam)
             ElseIf cim.AbsolutePath.Contains("/live/") Then
