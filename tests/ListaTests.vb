@@ -27,14 +27,6 @@ Public Class ListaTests
         Egeresemeny(f.lbox_zene, "MouseDown", sor.X + 5, sor.Y + sor.Height \ 2, MouseButtons.Right)
     End Sub
 
-    ''' <summary>Closing with X asks about the unsaved list; the answer No keeps the program open.</summary>
-    Private Sub Mentetlen_listat_kerdez()
-        Valasz(DialogResult.No)
-        Kattint(f.btn_bezaras)
-        Assert.AreEqual("Zenék listája nincs mentve, biztos bezárod?", Uzenetek.LastOrDefault)
-        Assert.IsFalse(f.IsDisposed)
-    End Sub
-
     <Test>
     Public Sub Fajlok_mappa_es_behuzas_hozzaadasa_a_hosszukkal()
         Dim a As String = Hang("a.mp3", 2), b As String = Hang("b.mp3", 3)
@@ -58,7 +50,7 @@ Public Class ListaTests
         Assert.AreEqual(7, f.lbox_zene.Items.Count)
         Assert.AreEqual("d.mp3   [0:01]", f.lbox_zene.Items(4))
         CollectionAssert.AreEqual(f.lbox_zene.Items.Cast(Of String).Select(Function(x) x.Split(" "c)(0)), frmMain.zenelistbox2.Items.Cast(Of String).Select(Function(x) Path.GetFileName(x)))
-        Mentetlen_listat_kerdez()
+        Mentetlen_listat_kerdez(f)
     End Sub
 
     <Test>
@@ -219,7 +211,7 @@ Public Class ListaTests
         Assert.AreNotEqual(WMPLib.WMPPlayState.wmppsPlaying, f.radiostream.playState)
         CollectionAssert.AreEqual({elso, "http://stream.radio.example/live/wien.mp3"}, frmMain.zenelistbox2.Items)
         Assert.AreEqual("A fájl sikeresen törölve lett!", Uzenetek.Last)
-        Mentetlen_listat_kerdez()
+        Mentetlen_listat_kerdez(f)
     End Sub
 
     <Test>

@@ -79,10 +79,7 @@ Public Class RadioTests
             CollectionAssert.AreEqual({"A felvétel sikeresen mentésre került, amelyet hozzáadtunk a zenékhez is!"}, Uzenetek)
         Next
         Assert.AreEqual("6", ProgramSettings.RadioRecordNumber)
-        Valasz(DialogResult.No)
-        Kattint(f.btn_bezaras)
-        Assert.AreEqual("Zenék listája nincs mentve, biztos bezárod?", Uzenetek.Last)
-        Assert.IsFalse(f.IsDisposed)
+        Mentetlen_listat_kerdez(f)
     End Sub
 End Class
 End Namespace

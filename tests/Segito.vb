@@ -102,6 +102,14 @@ Public Module Segito
         Return f
     End Function
 
+    ''' <summary>Closing with X asks about the unsaved list; the answer No keeps the program open.</summary>
+    Public Sub Mentetlen_listat_kerdez(ByVal f As frmMain)
+        Valasz(DialogResult.No)
+        Kattint(f.btn_bezaras)
+        Assert.AreEqual("Zenék listája nincs mentve, biztos bezárod?", Uzenetek.LastOrDefault)
+        Assert.IsFalse(f.IsDisposed)
+    End Sub
+
     ''' <summary>The mini player as the program uses it (My.Forms' default instance).</summary>
     Public Function Mini() As frmMini
         Return My.MyProject.Forms.frmMini
