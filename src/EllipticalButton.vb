@@ -220,6 +220,7 @@ Public Class EllipticalButton
                 Dim drawRect As New System.Drawing.Rectangle(4, 4, Me.Width - 8, Me.Height - 8)
 
                 g.DrawEllipse(pen3, drawRect)
+                pen3.Dispose()
             End If
 
             pen1.Dispose()

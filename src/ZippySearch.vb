@@ -37,7 +37,7 @@ Public Class ZippySearch
 
     Private Sub GoogleMotor()
         Try
-            Dim Kod As String = Functions.WebReq(GoogleSearch & keresem & " site:zippyshare.com&filter=0&start=" & GoogleStart)
+            Dim Kod As String = Functions.WebReq(GoogleSearch & Uri.EscapeDataString(keresem) & " site:zippyshare.com&filter=0&start=" & GoogleStart)
             Dim Tartom As New Regex("<a href=" & Chr(34) & "(.*?)" & Chr(34) & ">")
             Dim Matches As MatchCollection = Tartom.Matches(Kod)
 

@@ -36,7 +36,7 @@ Public Class frmAlvas
                     Application.Exit()
                 Case 1
                     Me.Close()
-                    Process.Start("shutdown", "-l -t 00")
+                    Process.Start("shutdown", "-l")
                     Application.Exit()
                 Case 2
                     Me.Close()

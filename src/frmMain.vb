@@ -632,12 +632,13 @@ Partial Public Class frmMain
                     Do While r.Peek() > -1
                         sorr = r.ReadLine
                         ' One entry per line as "name|path". A line without "|" throws, and the
-                        ' inner Catch stops loading the remaining lines. A "|" inside the name
-                        ' cuts the path at the next "|".
+                        ' inner Catch stops loading the remaining lines and closes the file. A "|"
+                        ' inside the name cuts the path at the next "|".
                         ZeneKezeles(sorr.ToString.Split("|")(0), sorr.ToString.Split("|")(1))
                     Loop
                     r.Close()
                 Catch ex As Exception
+                    If r IsNot Nothing Then r.Close()
 
                 End Try
             End If
@@ -722,6 +723,7 @@ Partial Public Class frmMain
             zenemodosit()
             MessageBox.Show("Az importálás sikeresen megtörtént!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
+            If r IsNot Nothing Then r.Close()
             MessageBox.Show("Hiba: " + ex.Message.ToString, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -878,12 +880,13 @@ Partial Public Class frmMain
 
     Public WithEvents downcab As New WebClient
     ''' <summary>
-    ''' Raised when the stream ends and also after CancelAsync. e.Cancelled and e.Error are not
-    ''' read, so the file is added to the list in either case.
+    ''' Raised when the stream ends and also after CancelAsync. A stopped recording is added to the
+    ''' list; a failed download (e.Error without e.Cancelled) shows the failure message instead.
     ''' </summary>
     Private Sub downcab_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downcab.DownloadFileCompleted
         Try
             btn_stoprecord.Visible = False
+            If e.Error IsNot Nothing AndAlso Not e.Cancelled Then Throw e.Error
             zenelistbox2.Items.Add(felvfajl)
             lbox_zene.Items.Add(felvfajl.Substring(Len(felvfajl) - StrReverse(felvfajl).IndexOf("\")))
             zenemodosit()

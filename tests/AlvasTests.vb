@@ -59,7 +59,7 @@ Public Class AlvasTests
 
     <Test>
     Public Sub Nullanal_a_valasztott_muveletet_vegzi_a_shutdown_standinnel()
-        For Each eset As KeyValuePair(Of Integer, String) In {New KeyValuePair(Of Integer, String)(1, "shutdown -l -t 00"), New KeyValuePair(Of Integer, String)(2, "shutdown -s -t 00"), New KeyValuePair(Of Integer, String)(3, "shutdown -r -t 00"), New KeyValuePair(Of Integer, String)(4, "shutdown /h")}
+        For Each eset As KeyValuePair(Of Integer, String) In {New KeyValuePair(Of Integer, String)(1, "shutdown -l"), New KeyValuePair(Of Integer, String)(2, "shutdown -s -t 00"), New KeyValuePair(Of Integer, String)(3, "shutdown -r -t 00"), New KeyValuePair(Of Integer, String)(4, "shutdown /h")}
             ' Hidden: under Mono, Application.Exit from inside a dialog's own loop does not end the program.
             Alvas(0, 0, eset.Key, True)
             Dim f As frmMain = My.MyProject.Forms.frmMain

@@ -66,7 +66,7 @@ Public Class BeallitasTests
     Public Sub Indulaskor_betolti_a_listat_lejatssza_az_utolsot_es_kilepeskor_menti_a_hangerot()
         Bezar()
         Dim dal As String = Hang("utolso.mp3", 5)
-        File.WriteAllLines(zenekhelye, {"Első|" & dal, "Rádió|http://stream.radio.example/live/wien.mp3"})
+        File.WriteAllLines(zenekhelye, {"Első|" & dal, "Rádió|http://stream.radio.example/live/wien.mp3", "rossz sor"})
         ProgramSettings.AutoImportMusic = True
         ProgramSettings.AutoPlayLastetMusic = True
         ProgramSettings.LastMusicLoad = dal
@@ -85,6 +85,9 @@ Public Class BeallitasTests
         Assert.AreEqual("chrome", frmMain.youtubepausemelyik)
         Assert.AreEqual(30, f.trb_musicvolume.Value)
         Assert.AreEqual(30, f.radiostream.settings.volume)
+        ' The line without "|" ends the loading and leaves the file free to be saved over.
+        Kattint(f.ListaMentéseToolStripMenuItem1)
+        Assert.AreEqual({"Első|" & dal, "Rádió|http://stream.radio.example/live/wien.mp3"}, File.ReadAllLines(zenekhelye))
 
         f.trb_musicvolume.Value = 70
         f.radiostream.URL = "http://stream.radio.example/live/hudson.mp3"
@@ -110,6 +113,9 @@ Public Class BeallitasTests
         Kattint(f.ListaBetöltéseToolStripMenuItem)
         CollectionAssert.AreEqual({"Wien", "Wien"}, f.lbox_zene.Items)
         CollectionAssert.AreEqual(frmMain.zenelistbox2.Items.Cast(Of String).Distinct(), {"http://stream.radio.example/live/wien.mp3"})
+        File.AppendAllLines(zenekhelye, {"rossz sor"})
+        Kattint(f.ListaBetöltéseToolStripMenuItem)
+        StringAssert.StartsWith("Hiba: ", Uzenetek.Last)
 
         Torol()
         Valasz(DialogResult.No)
@@ -118,6 +124,7 @@ Public Class BeallitasTests
         Assert.IsFalse(f.IsDisposed)
 
         Kattint(f.ListaMentéseToolStripMenuItem1)
+        CollectionAssert.DoesNotContain(File.ReadAllLines(zenekhelye), "rossz sor")
         Torol()
         Kattint(f.btn_bezaras)
         CollectionAssert.IsEmpty(Uzenetek)

@@ -79,6 +79,19 @@ Public Class RadioTests
             CollectionAssert.AreEqual({"A felvétel sikeresen mentésre került, amelyet hozzáadtunk a zenékhez is!"}, Uzenetek)
         Next
         Assert.AreEqual("6", ProgramSettings.RadioRecordNumber)
+        ' A stream that is not served: the failure is shown and nothing is added.
+        Dim elo As String = Path.Combine(Web, "site", "stream.radio.example", "live", "wien.mp3")
+        File.Move(elo, elo & ".ki")
+        Try
+            Torol()
+            Allomas("Ausztria", 0)
+            Kattint(f.RádióFelvételToolStripMenuItem)
+            Assert.IsTrue(Amig(Function() Not f.btn_stoprecord.Visible AndAlso Uzenetek.Count > 0))
+            CollectionAssert.AreEqual({"A felvétel sikertelen volt! A stream szerver nem támogatja a felvételt!"}, Uzenetek)
+            Assert.AreEqual(2, f.lbox_zene.Items.Count)
+        Finally
+            File.Move(elo & ".ki", elo)
+        End Try
         Mentetlen_listat_kerdez(f)
     End Sub
 End Class

@@ -33,6 +33,8 @@ Public Class WebTests
         Esemeny(f.txt_kereses, "KeyDown", New KeyEventArgs(Keys.Enter))
         Assert.IsTrue(Amig(Function() f.btn_kereses.Enabled AndAlso f.lbox_kereses.Items.Count = 1, 15000))
         CollectionAssert.AreEqual({"Tavaszi dal [0.01 MB]"}, f.lbox_kereses.Items)
+        Keres("dal #1", f.btn_kereses)
+        CollectionAssert.AreEqual({"Űr dal #1 [0.01 MB]"}, f.lbox_kereses.Items)
     End Sub
 
     <Test>

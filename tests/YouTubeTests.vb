@@ -25,11 +25,11 @@ Public Class YouTubeTests
     Public Sub A_kereses_listazza_a_videokat_es_lapoz()
         y.TextBox2.Text = "tavaszi"
         Kattint(y.Button2)
-        Assert.AreEqual(10, y.ListView1.Items.Count)
+        Assert.AreEqual(25, y.ListView1.Items.Count)
         Assert.AreEqual("Tavaszi szél vizet áraszt - élő felvétel|2012-03-15|dQw4a1", Sorok()(0))
         Assert.AreEqual("1. lap", y.Label1.Text)
         Kattint(y.Button3)
-        Assert.AreEqual("Tavaszi dal - gitár|2012-04-02|dQw4a2", Sorok()(0))
+        CollectionAssert.AreEqual({"Tavaszi vihar - zenekar|2010-05-30|dQw4c7"}, Sorok())
         Assert.AreEqual("2. lap", y.Label1.Text)
         Kattint(y.Button4)
         Assert.AreEqual("1. lap", y.Label1.Text)
@@ -67,6 +67,11 @@ Public Class YouTubeTests
         Assert.IsFalse(y.ProgressBar1.Visible)
         Assert.AreEqual(0, y.ProgressBar1.Value)
         Assert.IsTrue(y.TextBox1.Enabled)
+        Assert.AreEqual(0, My.MyProject.Forms.frmMain.lbox_zene.Items.Count)
+        ' A failed download of the converted file is shown, and nothing is played or listed.
+        y.downcab.DownloadFileAsync(New Uri("http://www.youtube-mp3.org/nincs.mp3"), Path.Combine(Tmp, "nincs.mp3"))
+        Assert.IsTrue(Amig(Function() Uzenetek.Count = 3))
+        StringAssert.Contains("404", Uzenetek.Last)
         Assert.AreEqual(0, My.MyProject.Forms.frmMain.lbox_zene.Items.Count)
     End Sub
 End Class

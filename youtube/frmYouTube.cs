@@ -653,7 +653,8 @@ namespace intoradio
 				if ((ProgressBar1.Value == 98))
 				{
 					// The first link whose href is longer than 100 characters is taken as the
-					// audio link, and the loop stops there.
+					// audio link, and the loop stops there. With no such link the timer still
+					// runs, and the throw below resets the form through the catch.
 					foreach (HtmlElement link in WebBrowser1.Document.Links)
 					{
 						var href = link.GetAttribute("href");
@@ -698,6 +699,10 @@ namespace intoradio
 							ProgressBar1.Value = 0;
 							break;
 						}
+					}
+					if (Timer1.Enabled)
+					{
+						throw new Exception("A konvertáló oldal nem adott letöltési linket.");
 					}
 				}
 			}
@@ -750,13 +755,21 @@ namespace intoradio
 		
 		/// <summary>
 		/// Runs when the saved file is complete; the path must match the one passed to
-		/// DownloadFileAsync, built from the same lhelye and pxcim.
+		/// DownloadFileAsync, built from the same lhelye and pxcim. A failed download shows its
+		/// error instead of playing and listing the file.
 		/// </summary>
 		private void downcab_DownloadFileCompleted(object sender, AsyncCompletedEventArgs e)
 		{
-			My.MyProject.Forms.frmMain.radiostream.URL = lhelye + @"\" + pxcim + ".mp3";
-			frmMain.zenelistbox2.Items.Add(lhelye + @"\" + pxcim + ".mp3");
-			My.MyProject.Forms.frmMain.lbox_zene.Items.Add(pxcim + ".mp3");
+			if (e.Error != null)
+			{
+				MessageBox.Show("Maximum 8perces zene tölthető le, ellenkező esetben váratlan hiba történt! Oka: " + e.Error.Message, "IntoKliens", MessageBoxButtons.OK, MessageBoxIcon.Error);
+			}
+			else
+			{
+				My.MyProject.Forms.frmMain.radiostream.URL = lhelye + @"\" + pxcim + ".mp3";
+				frmMain.zenelistbox2.Items.Add(lhelye + @"\" + pxcim + ".mp3");
+				My.MyProject.Forms.frmMain.lbox_zene.Items.Add(pxcim + ".mp3");
+			}
 			Button1.Enabled = true;
 			TextBox1.Enabled = true;
 			ProgressBar1.Style = ProgressBarStyle.Blocks;
@@ -862,8 +875,8 @@ namespace intoradio
 			laps();
 		}
 		/// <summary>
-		/// Clears the list first so pages do not pile up. The lap number is sent as start-index as
-		/// is.
+		/// Clears the list first so pages do not pile up. The feed gives 25 entries a page when no
+		/// max-results is sent, so page lap starts at entry (lap - 1) * 25 + 1.
 		/// </summary>
 		public void laps()
 		{
@@ -873,7 +886,7 @@ namespace intoradio
 			XmlReaderSettings readerSettings = new XmlReaderSettings();
 			// Lets a feed with a DOCTYPE load instead of throwing.
 			readerSettings.DtdProcessing = DtdProcessing.Ignore;
-			using (XmlReader reader = XmlReader.Create("http://gdata.youtube.com/feeds/api/videos/?q=" + Uri.EscapeDataString(TextBox2.Text) + "&start-index=" + Conversions.ToString(lap), readerSettings))
+			using (XmlReader reader = XmlReader.Create("http://gdata.youtube.com/feeds/api/videos/?q=" + Uri.EscapeDataString(TextBox2.Text) + "&start-index=" + Conversions.ToString((lap - 1) * 25 + 1), readerSettings))
 			{
 				objDoc.Load(reader);
 			}

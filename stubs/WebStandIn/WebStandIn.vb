@@ -10,7 +10,8 @@
 '   *.zippyshare.com            the file host: /v/<n>/file.html is the page of media file n (its
 '                               title and size), /musicHQ/<n>/0/file.mp3 the file itself
 '   gdata.youtube.com           the video feed: Atom entries from videos.txt (id|title|published)
-'                               whose titles hold every query word, paged by start-index
+'                               whose titles hold every query word, paged by start-index and
+'                               max-results (25 when not given)
 ' Usage: WebStandIn.exe PORT [FOLDER] [SECONDS]; it stops by itself after SECONDS (default 3600).
 Imports System.IO
 Imports System.Net
@@ -140,7 +141,7 @@ Module WebStandIn
 
     Private Function Feed(ByVal cim As Uri) As String
         Dim kerdes As String = Parameter(cim, "q")
-        Dim kezdet As Integer = 1, darab As Integer = 10
+        Dim kezdet As Integer = 1, darab As Integer = 25
         If Parameter(cim, "start-index") <> "" Then kezdet = Integer.Parse(Parameter(cim, "start-index"))
         If Parameter(cim, "max-results") <> "" Then darab = Integer.Parse(Parameter(cim, "max-results"))
         Dim xml As New StringBuilder("<?xml version='1.0' encoding='UTF-8'?><feed xmlns='http://www.w3.org/2005/Atom'><title>" & Kodol(kerdes) & "</title>")
