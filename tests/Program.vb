@@ -6,8 +6,8 @@ Imports NUnit.Framework.Internal
 Namespace Tests
 ''' <summary>
 ''' Runs the tests in this process on its main thread, where the forms live, prints each result as
-''' the test ends (with its failure) and a closing "N passed, N failed" line. An argument runs only the tests whose full
-''' name holds it.
+''' the test ends (with its failure) and a closing "N passed, N failed" line. An argument runs only
+''' the tests whose full name holds it.
 ''' </summary>
 Public Module Program
     <STAThread>
