@@ -67,11 +67,4 @@ Public Class AresioTrackBar
     End Sub
 
 End Class
-
-''' <summary>
-''' The same track bar under the name the mini player's designer uses.
-''' </summary>
-Public Class MirilixTrackBar
-    Inherits AresioTrackBar
-End Class
 End Namespace

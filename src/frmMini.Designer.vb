@@ -26,8 +26,8 @@ Partial Class frmMini
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMini))
         Me.lbl_musicposition = New System.Windows.Forms.Label()
         Me.lbl_radiocim = New System.Windows.Forms.Label()
-        Me.trb_musicvolume = New intoradio.MirilixTrackBar()
-        Me.trb_musicposition = New intoradio.MirilixTrackBar()
+        Me.trb_musicvolume = New intoradio.AresioTrackBar()
+        Me.trb_musicposition = New intoradio.AresioTrackBar()
         Me.btn_next = New intoradio.EllipticalButton()
         Me.btn_prev = New intoradio.EllipticalButton()
         Me.btn_play = New intoradio.EllipticalButton()
@@ -124,9 +124,9 @@ Partial Class frmMini
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents trb_musicvolume As MirilixTrackBar
+    Friend WithEvents trb_musicvolume As AresioTrackBar
     Friend WithEvents lbl_musicposition As System.Windows.Forms.Label
-    Friend WithEvents trb_musicposition As MirilixTrackBar
+    Friend WithEvents trb_musicposition As AresioTrackBar
     Friend WithEvents btn_next As EllipticalButton
     Friend WithEvents btn_prev As EllipticalButton
     Friend WithEvents btn_play As EllipticalButton

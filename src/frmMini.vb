@@ -46,24 +46,24 @@ Public Class frmMini
         Me.Location = New Point(xpos, ypos)
     End Sub
 
-    Private Sub MirilixTrackBar1_Click(sender As Object, e As EventArgs) Handles trb_musicposition.Click
+    Private Sub trb_musicposition_Click(sender As Object, e As EventArgs) Handles trb_musicposition.Click
         frmMain.trb_musicposition.Value = trb_musicposition.Value
         frmMain.zenehelye()
         frmMain.btnelenged = False
     End Sub
-    Private Sub MirilixTrackBar1_MouseDown(sender As Object, e As MouseEventArgs) Handles trb_musicposition.MouseDown
+    Private Sub trb_musicposition_MouseDown(sender As Object, e As MouseEventArgs) Handles trb_musicposition.MouseDown
         ' The flag marks a pending seek, so leaving the slider with the button still down applies
         ' the position once and clears it.
         frmMain.btnelenged = True
     End Sub
-    Private Sub MirilixTrackBar1_MouseLeave(sender As Object, e As EventArgs) Handles trb_musicposition.MouseLeave
+    Private Sub trb_musicposition_MouseLeave(sender As Object, e As EventArgs) Handles trb_musicposition.MouseLeave
         If frmMain.btnelenged = True Then
             frmMain.trb_musicposition.Value = trb_musicposition.Value
             frmMain.zenehelye()
             frmMain.btnelenged = False
         End If
     End Sub
-    Private Sub musicvolume_xy(sender As Object, e As EventArgs) Handles trb_musicvolume.MouseMove, trb_musicvolume.Click
+    Private Sub trb_musicvolume_MouseMove(sender As Object, e As EventArgs) Handles trb_musicvolume.MouseMove, trb_musicvolume.Click
         ' Both volume sliders span 0 to 100, matching the player's volume range.
         frmMain.radiostream.settings.volume = trb_musicvolume.Value
         frmMain.trb_musicvolume.Value = trb_musicvolume.Value
@@ -86,7 +86,7 @@ Public Class frmMini
         End If
     End Sub
 
-    Private Sub musicvolume_xy(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles trb_musicvolume.MouseMove
+    Private Sub trb_musicvolume_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles trb_musicvolume.MouseMove
 
     End Sub
 End Class
