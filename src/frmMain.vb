@@ -35,7 +35,7 @@ Partial Public Class frmMain
     Private WithEvents BS As New BuildString
     Dim cmdargs As String
 
-    Sub valami1()
+    Sub argumentumkuldes()
         Try
             ' Item(0) throws when there are no arguments, so a bare start forwards "1".
             cmdargs = My.Application.CommandLineArgs.Item(0).ToString
@@ -52,7 +52,7 @@ Partial Public Class frmMain
                 BS.PostString(objWindow, 1024, 0, cmdargs)
                 Threading.Thread.Sleep(100)
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -81,7 +81,6 @@ Partial Public Class frmMain
 
     Private Declare Auto Function FindWindow Lib "user32.dll" Alias "FindWindow" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
     Dim objMutex As Mutex
-    Dim valami As String
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A named mutex lets only one instance run. WaitOne(0) returns at once, and if another
         ' process holds the mutex, this one forwards its argument and ends. The mutex is kept in a
@@ -90,7 +89,7 @@ Partial Public Class frmMain
         If Not (objMutex.WaitOne(0, False)) Then
             objMutex.Close()
             objMutex = Nothing
-            Call valami1()
+            Call argumentumkuldes()
             End
         End If
         ' The second instance's FindWindow looks for exactly this title.
@@ -110,8 +109,7 @@ Partial Public Class frmMain
             ' Item(0) throws without arguments, so the Catch branch is the normal start. A passed
             ' path or URL overrides any last track set by settingsbetolt, and the window starts as
             ' the mini player. The update check only runs on a start without arguments.
-            valami = My.Application.CommandLineArgs.Item(0).ToString
-            radiostream.URL = valami
+            radiostream.URL = My.Application.CommandLineArgs.Item(0).ToString
             ' Deferred until the form is shown: a form cannot hide itself in its own Load.
             BeginInvoke(New MethodInvoker(Sub()
                                               Hide()
@@ -158,13 +156,13 @@ Partial Public Class frmMain
         Me.Visible = True
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' radiobezar saves the same two values before calling Application.Exit.
         ProgramSettings.Volume = trb_musicvolume.Value
         ProgramSettings.LastMusicLoad = radiostream.URL
     End Sub
 
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub frmMain_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' Hiding the minimised form raises VisibleChanged, which shows the mini player.
         If Me.WindowState = FormWindowState.Minimized Then
             Me.ShowInTaskbar = False
@@ -172,7 +170,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Form1_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub frmMain_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.WindowState = FormWindowState.Normal Or WindowState = FormWindowState.Maximized Then
             show_form.Enabled = False
             trb_musicvolume.Value = radiostream.settings.volume
@@ -217,7 +215,6 @@ Partial Public Class frmMain
     Private Sub ResizeBR_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResizeBR.Tick
         Me.BackgroundImage = Nothing
         Dim p As New Point
-        Dim p2 As New Point
 
         p.X = Cursor.Position.X - Me.Left
         p.Y = Cursor.Position.Y - Me.Top
@@ -229,7 +226,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub musicvolume_xy(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trb_musicvolume.MouseMove
+    Private Sub trb_musicvolume_MouseMove(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trb_musicvolume.MouseMove
         radiostream.settings.volume = trb_musicvolume.Value
     End Sub
 
@@ -260,16 +257,16 @@ Partial Public Class frmMain
     Sub zenehelye()
         Try
             If radiostream.currentMedia.duration <> 0 Then
-                Dim multiple As Double
-                Dim posi As Integer
-                Dim tempage As Double
-                Dim returninteger As Double
+                Dim hossz As Double
+                Dim hosszms As Integer
+                Dim arany As Double
+                Dim pozicioms As Double
                 Dim M As Integer
-                tempage = Convert.ToDouble(trb_musicposition.Value) / 1000
-                multiple = radiostream.currentMedia.duration
-                posi = Convert.ToInt32(multiple * 1000)
-                returninteger = (posi * tempage)
-                M = returninteger / 1000
+                arany = Convert.ToDouble(trb_musicposition.Value) / 1000
+                hossz = radiostream.currentMedia.duration
+                hosszms = Convert.ToInt32(hossz * 1000)
+                pozicioms = (hosszms * arany)
+                M = pozicioms / 1000
                 radiostream.Ctlcontrols.currentPosition = M
             Else
                 trb_musicposition.Value = 0
@@ -312,20 +309,20 @@ Partial Public Class frmMain
 
         End Try
         Try
-            Dim juj As String = ""
+            Dim hosszszoveg As String = ""
             Try
                 If radiostream.URL <> "" Then
                     If radiostream.currentMedia.durationString = "00:00:00" Then
-                        juj = ""
+                        hosszszoveg = ""
                     Else
-                        juj = "/" & radiostream.currentMedia.durationString
+                        hosszszoveg = "/" & radiostream.currentMedia.durationString
                     End If
                 End If
             Catch ex As Exception
-                juj = ""
+                hosszszoveg = ""
             End Try
-            lbl_musicposition.Text = radiostream.Ctlcontrols.currentPositionString & juj
-            frmMini.lbl_musicposition.Text = radiostream.Ctlcontrols.currentPositionString & juj
+            lbl_musicposition.Text = radiostream.Ctlcontrols.currentPositionString & hosszszoveg
+            frmMini.lbl_musicposition.Text = radiostream.Ctlcontrols.currentPositionString & hosszszoveg
             ' Uses the value from the previous tick. Above 997 of 1000 counts as the end of the
             ' track; for a 200 s track that is roughly the last half second. The bar is reset
             ' before advancing so the same near-end value does not trigger again.
@@ -383,7 +380,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lbox_zene.DrawItem
+    Private Sub lbox_zene_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lbox_zene.DrawItem
         Try
             e.DrawBackground()
             Dim g As Graphics = e.Graphics
@@ -401,7 +398,7 @@ Partial Public Class frmMain
 
         End Try
     End Sub
-    Private Sub lbx_kereses_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lbox_kereses.DrawItem
+    Private Sub lbox_kereses_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lbox_kereses.DrawItem
         Try
             e.DrawBackground()
             Dim g As Graphics = e.Graphics
@@ -418,11 +415,11 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ListBox1_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles lbox_kereses.MeasureItem, lbox_zene.MeasureItem
+    Private Sub lbox_zene_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles lbox_kereses.MeasureItem, lbox_zene.MeasureItem
         e.ItemHeight = 20
     End Sub
 
-    Private Sub ListBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_zene.MouseDown
+    Private Sub lbox_zene_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_zene.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 ' IndexFromPoint returns -1 when no item is under the cursor. Right-click selects
@@ -439,7 +436,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub lbx_kereses_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_kereses.MouseDown
+    Private Sub lbox_kereses_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_kereses.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 Dim I As Integer = lbox_kereses.IndexFromPoint(New Point(e.X, e.Y))
@@ -454,21 +451,21 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbox_zene.SelectedIndexChanged
+    Private Sub lbox_zene_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbox_zene.SelectedIndexChanged
         zenelistbox2.SelectedIndex = lbox_zene.SelectedIndex
     End Sub
 
 
-    Private Sub ListBox1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_zene.MouseDoubleClick
+    Private Sub lbox_zene_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_zene.MouseDoubleClick
         zenelistbox2.SelectedIndex = lbox_zene.SelectedIndex
         radiostream.URL = CStr(zenelistbox2.SelectedItem)
     End Sub
 
-    Private Sub lbx_kereses_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_kereses.MouseDoubleClick
+    Private Sub lbox_kereses_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbox_kereses.MouseDoubleClick
         ZippySearch.PlayZippyMusic(lbox_kereses.SelectedIndex)
     End Sub
 
-    Private Sub lbx_kereses_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbox_kereses.SelectedIndexChanged
+    Private Sub lbox_kereses_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbox_kereses.SelectedIndexChanged
         ZippySearch.ZippyListbox.SelectedIndex = lbox_kereses.SelectedIndex
     End Sub
     Public Sub betzene()
@@ -503,19 +500,19 @@ Partial Public Class frmMain
         ' Set the help text description for the FolderBrowserDialog.
         MF.Description = "Válaszd ki a mappát, majd kattints az OK gombra!"
 
-        Dim aa As String()
+        Dim fajlok As String()
 
         If MF.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            aa = Directory.GetFiles(MF.SelectedPath, "*.mp3")
-            For i = 0 To UBound(aa)
-                ' Invoke waits for the lambda to finish, so aa(i) is read with the current i; an
-                ' asynchronous call could see a later i.
-                Me.Invoke(Sub() zenelistbox2.Items.Add(aa(i)))
-                Dim w = New MP3FileInfoReader(aa(i))
-                Dim s As String = aa(i)
+            fajlok = Directory.GetFiles(MF.SelectedPath, "*.mp3")
+            For i = 0 To UBound(fajlok)
+                ' Invoke waits for the lambda to finish, so fajlok(i) is read with the current i;
+                ' an asynchronous call could see a later i.
+                Me.Invoke(Sub() zenelistbox2.Items.Add(fajlok(i)))
+                Dim w = New MP3FileInfoReader(fajlok(i))
+                Dim s As String = fajlok(i)
                 Dim ss As String = StrReverse(s)
-                Dim pe = s.Substring(Len(s) - ss.IndexOf(IO.Path.DirectorySeparatorChar))
-                Me.Invoke(Sub() lbox_zene.Items.Add(pe + "   [" + w.DurationString + "]"))
+                Dim nev = s.Substring(Len(s) - ss.IndexOf(IO.Path.DirectorySeparatorChar))
+                Me.Invoke(Sub() lbox_zene.Items.Add(nev + "   [" + w.DurationString + "]"))
             Next
             zenemodosit()
         End If
@@ -527,28 +524,28 @@ Partial Public Class frmMain
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ListBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbox_zene.DragDrop
+    Private Sub lbox_zene_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbox_zene.DragDrop
         Dim files() As String
         files = CType(e.Data.GetData(DataFormats.FileDrop), String())
-        For Each stringg As String In files
-            If IO.Directory.Exists(stringg) Then
-                MessageBox.Show(stringg)
-                Dim aa As String()
-                aa = Directory.GetFiles(stringg, "*.mp3")
-                For i = 0 To UBound(aa)
+        For Each elem As String In files
+            If IO.Directory.Exists(elem) Then
+                MessageBox.Show(elem)
+                Dim fajlok As String()
+                fajlok = Directory.GetFiles(elem, "*.mp3")
+                For i = 0 To UBound(fajlok)
 
-                    Me.Invoke(Sub() zenelistbox2.Items.Add(aa(i)))
-                    Dim w = New MP3FileInfoReader(aa(i))
-                    Dim s As String = aa(i)
+                    Me.Invoke(Sub() zenelistbox2.Items.Add(fajlok(i)))
+                    Dim w = New MP3FileInfoReader(fajlok(i))
+                    Dim s As String = fajlok(i)
                     Dim ss As String = StrReverse(s)
-                    Dim pe = s.Substring(Len(s) - ss.IndexOf(IO.Path.DirectorySeparatorChar))
-                    Me.Invoke(Sub() lbox_zene.Items.Add(pe + "   [" + w.DurationString + "]"))
+                    Dim nev = s.Substring(Len(s) - ss.IndexOf(IO.Path.DirectorySeparatorChar))
+                    Me.Invoke(Sub() lbox_zene.Items.Add(nev + "   [" + w.DurationString + "]"))
                 Next
-            ElseIf IO.File.Exists(stringg) Then
+            ElseIf IO.File.Exists(elem) Then
                 Try
-                    zenelistbox2.Items.Add(stringg)
-                    Dim w = New MP3FileInfoReader(stringg)
-                    Dim s As String = stringg
+                    zenelistbox2.Items.Add(elem)
+                    Dim w = New MP3FileInfoReader(elem)
+                    Dim s As String = elem
                     lbox_zene.Items.Add(s.Substring(Len(s) - StrReverse(s).IndexOf(IO.Path.DirectorySeparatorChar)) + "   [" + w.DurationString + "]")
                 Catch ex As Exception
 
@@ -558,7 +555,7 @@ Partial Public Class frmMain
         zenemodosit()
     End Sub
 
-    Private Sub ListBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbox_zene.DragEnter
+    Private Sub lbox_zene_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbox_zene.DragEnter
         ' Only file drops get the Copy effect; anything else leaves the effect at None and no drop
         ' happens.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
@@ -634,7 +631,7 @@ Partial Public Class frmMain
                         ' One entry per line as "name|path". A line without "|" throws, and the
                         ' inner Catch stops loading the remaining lines and closes the file. A "|"
                         ' inside the name cuts the path at the next "|".
-                        ZeneKezeles(sorr.ToString.Split("|")(0), sorr.ToString.Split("|")(1))
+                        ZeneKezeles(sorr.Split("|")(0), sorr.Split("|")(1))
                     Loop
                     r.Close()
                 Catch ex As Exception
@@ -717,14 +714,14 @@ Partial Public Class frmMain
             r = New System.IO.StreamReader(zenekhelye)
             Do While r.Peek() > -1
                 sorr = r.ReadLine
-                ZeneKezeles(sorr.ToString.Remove(0, 0).Split("|")(0).ToString, sorr.ToString.Remove(0, 0).Split("|")(1).ToString)
+                ZeneKezeles(sorr.Split("|")(0), sorr.Split("|")(1))
             Loop
             r.Close()
             zenemodosit()
             MessageBox.Show("Az importálás sikeresen megtörtént!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             If r IsNot Nothing Then r.Close()
-            MessageBox.Show("Hiba: " + ex.Message.ToString, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Hiba: " + ex.Message, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -741,7 +738,7 @@ Partial Public Class frmMain
             mentettezene()
             MessageBox.Show("A zenék listája sikeresen mentve!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-            MessageBox.Show("Hiba: " + ex.Message.ToString, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Hiba: " + ex.Message, "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -797,9 +794,9 @@ Partial Public Class frmMain
         If lbox_zene.Text = "" Then
             MessageBox.Show("Jelölj ki egy zenét!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Dim csiga As String = zenelistbox2.SelectedItem
-            If System.IO.File.Exists(csiga) Then
-                Dim info As New System.IO.FileInfo(csiga)
+            Dim fajl As String = zenelistbox2.SelectedItem
+            If System.IO.File.Exists(fajl) Then
+                Dim info As New System.IO.FileInfo(fajl)
                 If info.Extension = ".mp3" Then
                     frmId3.ShowDialog()
                 Else
@@ -816,8 +813,8 @@ Partial Public Class frmMain
             MessageBox.Show("Jelölj ki egy zenét!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             If System.IO.File.Exists(zenelistbox2.SelectedItem) Then
-                Dim bb As New frmInformacio(zenelistbox2.SelectedItem)
-                bb.Show()
+                Dim informacio As New frmInformacio(zenelistbox2.SelectedItem)
+                informacio.Show()
             Else
                 MessageBox.Show("A fájl nem létezik!", "IntoRadio", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -865,7 +862,7 @@ Partial Public Class frmMain
         ' The stream URL is in the fourth column, which is hidden with width 0.
         Dim urlja As String = lv_listorszag.Items(lv_listorszag.SelectedIndices(0)).SubItems(3).Text
 
-        downcab.DownloadFileAsync(New Uri(urlja), felvfajl)
+        letolto.DownloadFileAsync(New Uri(urlja), felvfajl)
 
         ' b is a String, and VB "+" adds numerically here: "5" + 1 gives 6, so the next recording
         ' gets the next number.
@@ -874,16 +871,16 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_stoprecord.Click
-        downcab.CancelAsync()
+    Private Sub btn_stoprecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_stoprecord.Click
+        letolto.CancelAsync()
     End Sub
 
-    Public WithEvents downcab As New WebClient
+    Public WithEvents letolto As New WebClient
     ''' <summary>
     ''' Raised when the stream ends and also after CancelAsync. A stopped recording is added to the
     ''' list; a failed download (e.Error without e.Cancelled) shows the failure message instead.
     ''' </summary>
-    Private Sub downcab_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles downcab.DownloadFileCompleted
+    Private Sub letolto_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles letolto.DownloadFileCompleted
         Try
             btn_stoprecord.Visible = False
             If e.Error IsNot Nothing AndAlso Not e.Cancelled Then Throw e.Error
@@ -928,20 +925,20 @@ Partial Public Class frmMain
 
 
     Private Sub btn_kereses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_kereses.Click
-        Dim zipreq As New ZippySearch(lbox_kereses, btn_kereses, btn_kerestovabb)
-        zipreq.kereses(txt_kereses.Text, 0)
+        Dim kereso As New ZippySearch(lbox_kereses, btn_kereses, btn_kerestovabb)
+        kereso.kereses(txt_kereses.Text, 0)
     End Sub
 
     Private Sub txt_kereses_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_kereses.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim zipreq As New ZippySearch(lbox_kereses, btn_kereses, btn_kerestovabb)
-            zipreq.kereses(txt_kereses.Text, 0)
+            Dim kereso As New ZippySearch(lbox_kereses, btn_kereses, btn_kerestovabb)
+            kereso.kereses(txt_kereses.Text, 0)
         End If
     End Sub
 
     Private Sub btn_kerestovabb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_kerestovabb.Click
-        Dim zipreq As New ZippySearch(lbox_kereses, btn_kereses, btn_kerestovabb)
-        zipreq.kereses(txt_kereses.Text, 10)
+        Dim kereso As New ZippySearch(lbox_kereses, btn_kereses, btn_kerestovabb)
+        kereso.kereses(txt_kereses.Text, 10)
     End Sub
 
     Private Sub tsm_kereses_hozzaadlista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsm_kereses_hozzaadlista.Click
@@ -977,7 +974,7 @@ Partial Public Class frmMain
         DesignerFunctions.btn_kereses()
     End Sub
 
-    Private Sub musicvolume_xy(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trb_musicvolume.MouseMove
+    Private Sub trb_musicvolume_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trb_musicvolume.MouseMove
 
     End Sub
 End Class

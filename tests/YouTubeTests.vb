@@ -69,7 +69,7 @@ Public Class YouTubeTests
         Assert.IsTrue(y.TextBox1.Enabled)
         Assert.AreEqual(0, My.MyProject.Forms.frmMain.lbox_zene.Items.Count)
         ' A failed download of the converted file is shown, and nothing is played or listed.
-        y.downcab.DownloadFileAsync(New Uri("http://www.youtube-mp3.org/nincs.mp3"), Path.Combine(Tmp, "nincs.mp3"))
+        y.letolto.DownloadFileAsync(New Uri("http://www.youtube-mp3.org/nincs.mp3"), Path.Combine(Tmp, "nincs.mp3"))
         Assert.IsTrue(Amig(Function() Uzenetek.Count = 3))
         StringAssert.Contains("404", Uzenetek.Last)
         Assert.AreEqual(0, My.MyProject.Forms.frmMain.lbox_zene.Items.Count)

@@ -1,7 +1,4 @@
-using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 using System;
-using System.Collections;
 using System.ComponentModel;
 using System.Diagnostics;
 using System.Drawing;
@@ -16,14 +13,14 @@ namespace intoradio
 	public class frmYouTube : Form
 	{
 		/// <summary>
-		/// The WebClient is assigned through the downcab property so its setter hooks
+		/// The WebClient is assigned through the letolto property so its setter hooks
 		/// DownloadFileCompleted; creating it before InitializeComponent makes it ready before any
 		/// control event can fire.
 		/// </summary>
 		public frmYouTube()
 		{
 			Load += frmYouTube_Load;
-			downcab = new System.Net.WebClient();
+			letolto = new System.Net.WebClient();
 			InitializeComponent();
 		}
 		
@@ -82,8 +79,8 @@ namespace intoradio
 		private System.Windows.Forms.Button _Button4;
 		[AccessedThroughProperty("Label1")]
 		private System.Windows.Forms.Label _Label1;
-		[AccessedThroughProperty("downcab")]
-		private System.Net.WebClient _downcab;
+		[AccessedThroughProperty("letolto")]
+		private System.Net.WebClient _letolto;
 		
 		//NOTE: The following procedure is required by the Windows Form Designer
 		//It can be modified using the Windows Form Designer.  
@@ -603,8 +600,8 @@ namespace intoradio
 			ProgressBar1.Visible = true;
 		}
 		
-		private string playx = "";
-		private string pxcim = "";
+		private string hanglink = "";
+		private string zenecim = "";
 		private string lhelye = "";
 		/// <summary>
 		/// Resets the conversion state and controls each time the form loads.
@@ -613,8 +610,8 @@ namespace intoradio
 		{
 			ProgressBar1.Value = 0;
 			ProgressBar1.Style = ProgressBarStyle.Blocks;
-			playx = "";
-			pxcim = "";
+			hanglink = "";
+			zenecim = "";
 			TextBox1.Text = "";
 			Button1.Enabled = true;
 			TextBox1.Enabled = true;
@@ -648,7 +645,7 @@ namespace intoradio
 				}
 				if ((ProgressBar1.Value == 96))
 				{
-					pxcim = WebBrowser1.Document.GetElementById("title").InnerText.Replace("Title: ", "");
+					zenecim = WebBrowser1.Document.GetElementById("title").InnerText.Replace("Title: ", "");
 				}
 				if ((ProgressBar1.Value == 98))
 				{
@@ -660,33 +657,32 @@ namespace intoradio
 						var href = link.GetAttribute("href");
 						if (href.Length > 100)
 						{
-							playx = href;
+							hanglink = href;
 							if (ProgramSettings.YoutubeKliens)
 							{
 								// ha le akarjuk tölteni
 								lhelye = ProgramSettings.YoutubeSaveFolder;
-								string ptchs = lhelye;
-								if (!Directory.Exists(ptchs))
+								if (!Directory.Exists(lhelye))
 								{
-									Directory.CreateDirectory(ptchs);
+									Directory.CreateDirectory(lhelye);
 								}
 								// The title is cleaned before the download starts so the
-								// completion handler, which reads pxcim and lhelye again, builds
+								// completion handler, which reads zenecim and lhelye again, builds
 								// the same path that was written.
-								pxcim = ToFileName(pxcim);
+								zenecim = ToFileName(zenecim);
 								// Asynchronous, so the form stays busy until
-								// downcab_DownloadFileCompleted runs; Button1 and TextBox1 stay
-								// disabled until then, which keeps lhelye and pxcim from changing
+								// letolto_DownloadFileCompleted runs; Button1 and TextBox1 stay
+								// disabled until then, which keeps lhelye and zenecim from changing
 								// mid-download.
-								downcab.DownloadFileAsync(new Uri(playx), lhelye + @"\" + pxcim + ".mp3");
+								letolto.DownloadFileAsync(new Uri(hanglink), lhelye + @"\" + zenecim + ".mp3");
 								ProgressBar1.Style = ProgressBarStyle.Marquee;
 							}
 							else
 							{
 								//ha nem akarjuk letölteni
-								My.MyProject.Forms.frmMain.radiostream.URL = playx;
-								frmMain.zenelistbox2.Items.Add(playx);
-								My.MyProject.Forms.frmMain.lbox_zene.Items.Add(pxcim);
+								My.MyProject.Forms.frmMain.radiostream.URL = hanglink;
+								frmMain.zenelistbox2.Items.Add(hanglink);
+								My.MyProject.Forms.frmMain.lbox_zene.Items.Add(zenecim);
 								Button1.Enabled = true;
 								TextBox1.Enabled = true;
 								ProgressBar1.Style = ProgressBarStyle.Blocks;
@@ -717,24 +713,24 @@ namespace intoradio
 				ProgressBar1.Value = 0;
 			}
 		}
-		public virtual System.Net.WebClient downcab
+		public virtual System.Net.WebClient letolto
 		{
 			get
 			{
-				return this._downcab;
+				return this._letolto;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				AsyncCompletedEventHandler obj = this.downcab_DownloadFileCompleted;
-				if (this._downcab != null)
+				AsyncCompletedEventHandler obj = this.letolto_DownloadFileCompleted;
+				if (this._letolto != null)
 				{
-					this._downcab.DownloadFileCompleted -= obj;
+					this._letolto.DownloadFileCompleted -= obj;
 				}
-				this._downcab = value;
-				if (this._downcab != null)
+				this._letolto = value;
+				if (this._letolto != null)
 				{
-					this._downcab.DownloadFileCompleted += obj;
+					this._letolto.DownloadFileCompleted += obj;
 				}
 			}
 		}
@@ -755,10 +751,10 @@ namespace intoradio
 		
 		/// <summary>
 		/// Runs when the saved file is complete; the path must match the one passed to
-		/// DownloadFileAsync, built from the same lhelye and pxcim. A failed download shows its
+		/// DownloadFileAsync, built from the same lhelye and zenecim. A failed download shows its
 		/// error instead of playing and listing the file.
 		/// </summary>
-		private void downcab_DownloadFileCompleted(object sender, AsyncCompletedEventArgs e)
+		private void letolto_DownloadFileCompleted(object sender, AsyncCompletedEventArgs e)
 		{
 			if (e.Error != null)
 			{
@@ -766,9 +762,9 @@ namespace intoradio
 			}
 			else
 			{
-				My.MyProject.Forms.frmMain.radiostream.URL = lhelye + @"\" + pxcim + ".mp3";
-				frmMain.zenelistbox2.Items.Add(lhelye + @"\" + pxcim + ".mp3");
-				My.MyProject.Forms.frmMain.lbox_zene.Items.Add(pxcim + ".mp3");
+				My.MyProject.Forms.frmMain.radiostream.URL = lhelye + @"\" + zenecim + ".mp3";
+				frmMain.zenelistbox2.Items.Add(lhelye + @"\" + zenecim + ".mp3");
+				My.MyProject.Forms.frmMain.lbox_zene.Items.Add(zenecim + ".mp3");
 			}
 			Button1.Enabled = true;
 			TextBox1.Enabled = true;
@@ -789,29 +785,18 @@ namespace intoradio
 		/// </summary>
 		private void LoopThroughXmlDoc(XmlNodeList nodeList)
 		{
-			var enumerator = default(IEnumerator);
-			try
+			foreach (XmlElement val in nodeList)
 			{
-				enumerator = nodeList.GetEnumerator();
-				while (enumerator.MoveNext())
-				{
-					var val = (XmlElement) enumerator.Current;
-					var lvl = new ListViewItem(val.GetElementsByTagName("title").Item(0).InnerText.Trim());
-					// Keeps only the part of the timestamp before 'T', which is the date.
-					lvl.SubItems.Add(val.GetElementsByTagName("published").Item(0).InnerText.Trim().ToString().Remove(0, 0).Split('T')[0].ToString());
-					
-					// Stripping the feed prefix leaves the bare video ID, which the click handlers
-					// use for the thumbnail, watch and embed URLs.
-					string id = val.GetElementsByTagName("id").Item(0).InnerText.Trim().Replace("http://gdata.youtube.com/feeds/api/videos/", "");
-					// Stored in the zero-width column, so it is kept per row but not shown.
-					lvl.SubItems.Add(id);
-					ListView1.Items.AddRange(new[] {lvl});
-				}
-			}
-			finally
-			{
-				if (enumerator is IDisposable)
-					(enumerator as IDisposable).Dispose();
+				var lvl = new ListViewItem(val.GetElementsByTagName("title").Item(0).InnerText.Trim());
+				// Keeps only the part of the timestamp before 'T', which is the date.
+				lvl.SubItems.Add(val.GetElementsByTagName("published").Item(0).InnerText.Trim().Split('T')[0]);
+				
+				// Stripping the feed prefix leaves the bare video ID, which the click handlers
+				// use for the thumbnail, watch and embed URLs.
+				string id = val.GetElementsByTagName("id").Item(0).InnerText.Trim().Replace("http://gdata.youtube.com/feeds/api/videos/", "");
+				// Stored in the zero-width column, so it is kept per row but not shown.
+				lvl.SubItems.Add(id);
+				ListView1.Items.Add(lvl);
 			}
 		}
 		
@@ -825,8 +810,7 @@ namespace intoradio
 			{
 				return;
 			}
-			// Round-trips the index through text; the result equals SelectedIndices[0].
-			int selidx = checked((int) Math.Round(Conversion.Val(ListView1.SelectedIndices[0].ToString())));
+			int selidx = ListView1.SelectedIndices[0];
 			if (Button1.Enabled == true)
 			{
 				PictureBox1.ImageLocation = "http://i.ytimg.com/vi/" + ListView1.Items[selidx].SubItems[2].Text + "/0.jpg";
@@ -844,7 +828,7 @@ namespace intoradio
 			{
 				return;
 			}
-			int selidx = checked((int) Math.Round(Conversion.Val(ListView1.SelectedIndices[0].ToString())));
+			int selidx = ListView1.SelectedIndices[0];
 			if (Button1.Enabled == true)
 			{
 				PictureBox1.ImageLocation = "http://i.ytimg.com/vi/" + ListView1.Items[selidx].SubItems[2].Text + "/0.jpg";
@@ -871,7 +855,7 @@ namespace intoradio
 		}
 		private void Button3_Click(System.Object sender, System.EventArgs e)
 		{
-			lap = checked(lap + 1);
+			lap++;
 			laps();
 		}
 		/// <summary>
@@ -886,7 +870,7 @@ namespace intoradio
 			XmlReaderSettings readerSettings = new XmlReaderSettings();
 			// Lets a feed with a DOCTYPE load instead of throwing.
 			readerSettings.DtdProcessing = DtdProcessing.Ignore;
-			using (XmlReader reader = XmlReader.Create("http://gdata.youtube.com/feeds/api/videos/?q=" + Uri.EscapeDataString(TextBox2.Text) + "&start-index=" + Conversions.ToString((lap - 1) * 25 + 1), readerSettings))
+			using (XmlReader reader = XmlReader.Create("http://gdata.youtube.com/feeds/api/videos/?q=" + Uri.EscapeDataString(TextBox2.Text) + "&start-index=" + ((lap - 1) * 25 + 1).ToString(), readerSettings))
 			{
 				objDoc.Load(reader);
 			}
@@ -894,7 +878,7 @@ namespace intoradio
 			LoopThroughXmlDoc(nodeList);
 			// Updated only after the feed loaded; a load failure throws before this line and
 			// leaves the old label.
-			Label1.Text = Conversions.ToString(lap) + ". lap";
+			Label1.Text = lap + ". lap";
 		}
 		
 		private void Button4_Click(System.Object sender, System.EventArgs e)
@@ -902,7 +886,7 @@ namespace intoradio
 			// Keeps lap at 1 or more, which is also the value a new search starts from.
 			if (lap > 1)
 			{
-				lap = checked(lap - 1);
+				lap--;
 				laps();
 			}
 			else
