@@ -42,7 +42,7 @@ Public Class MusicPlayer
 
     End Sub
 
-    Public Shared Sub stop2()
+    Public Shared Sub stopmusic()
         frmMain.radiostream.Ctlcontrols.stop()
     End Sub
 
@@ -55,14 +55,13 @@ Public Class MusicPlayer
 
                 ' Random pick: Next(maxIndex) gives 0 to Count-1, so 7 items give 0–6. It can
                 ' repeat the current track and does not go through FileChecks.
-                If frmMain.veletlenszeru = True Then ' ha random van bekapcsolva véletlenszerű dalt kerástolat megy.
+                If frmMain.veletlenszeru = True Then ' véletlenszerű lejátszásnál véletlen dal jön.
 
                     Dim generate As New Random 'rnd generálo
                     Dim maxIndex As Integer = frmMain.lbox_zene.Items.Count 'rndgen max ertek
-                    Dim szamtoto As String
-                    szamtoto = (generate.Next(maxIndex)) ' Egy szám tőtő szövegként
-                    frmMain.lbox_zene.SelectedIndex = szamtoto 'songistbox = mutals
-                    frmMain.zenelistbox2.SelectedIndex = szamtoto 'zenelistbohx 2= Path.
+                    Dim index As Integer = generate.Next(maxIndex)
+                    frmMain.lbox_zene.SelectedIndex = index 'lbox_zene = a látható nevek
+                    frmMain.zenelistbox2.SelectedIndex = index 'zenelistbox2 = az útvonalak
                     frmMain.radiostream.URL = frmMain.zenelistbox2.SelectedItem
 
                 Else

@@ -188,7 +188,7 @@ Public Class ProgramSettings
         End Set
     End Property
 
-#Region "Ostantí Setting"
+#Region "Other Settings"
 
     ''' <summary>
     ''' A blank entry is replaced by the "RadioSaveMusic" folder under the startup folder, e.g.

@@ -36,14 +36,9 @@ Public Class TabControlClass
 
         Dim G As Graphics = e.Graphics
 
-        Dim x As Integer
-        Dim borderShift As Integer
         Dim tabRect As Rectangle
         Dim brush As New SolidBrush(Color.Empty)
         Dim stringFormat As StringFormat
-
-        borderShift = 0
-
 
         G.Clear(Color.FromArgb(23, 102, 177))
 
@@ -51,8 +46,6 @@ Public Class TabControlClass
         ' overlaps the body border.
         For i = 0 To Me.TabCount - 1
             tabRect = Me.GetTabRect(i)
-
-            x = 0
 
             If (Not (i = Me.SelectedIndex)) Then
 
@@ -86,9 +79,6 @@ Public Class TabControlClass
                 G.DrawPath(DesignFunctions.ToPen(150, 151, 153), DesignFunctions.RoundRect(New Rectangle(New Point(tabRect.X - 2, tabRect.Y), New Size(tabRect.Width + 2, tabRect.Height - 2)), 2))
                 ' Covers the outline's bottom edge so the selected tab opens into the page.
                 G.FillRectangle(DesignFunctions.ToBrush(245, 245, 245), New Rectangle(New Point(tabRect.X - 1, tabRect.Y + 1), New Size(tabRect.Width + 1, tabRect.Height)))
-
-
-                x = 0
 
                 'Draw Text.
                 stringFormat = New StringFormat()

@@ -29,10 +29,10 @@ Public Class ZippySearch
         frmMain.btn_kerestovabb.Enabled = False
         GoogleStart += mennyi
         keresem = keres
-        Dim ID As New Threading.Thread(AddressOf GoogleMotor)
+        Dim szal As New Threading.Thread(AddressOf GoogleMotor)
         ' Background thread keeps the UI responsive and does not keep the process alive.
-        ID.IsBackground = True
-        ID.Start()
+        szal.IsBackground = True
+        szal.Start()
     End Sub
 
     Private Sub GoogleMotor()

@@ -1,6 +1,5 @@
 Namespace intoradio
 Public Class frmAlvas
-    Dim lstvrs As String
     Dim hours As Integer
     Dim mins As Integer
     Dim seconds As Integer
@@ -56,8 +55,7 @@ Public Class frmAlvas
 
     Private Function formatTo2Digits(ByVal Val As Integer) As String
         If Val.ToString.Length = 1 Then
-            Dim s As String = "0" & Val.ToString
-            Return s
+            Return "0" & Val.ToString
         End If
         Return Val.ToString
     End Function
