@@ -38,15 +38,15 @@ Public Class ZippySearch
     Private Sub GoogleMotor()
         Try
             Dim Kod As String = Functions.WebReq(GoogleSearch & Uri.EscapeDataString(keresem) & " site:zippyshare.com&filter=0&start=" & GoogleStart)
-            Dim Tartom As New Regex("<a href=" & Chr(34) & "(.*?)" & Chr(34) & ">")
-            Dim Matches As MatchCollection = Tartom.Matches(Kod)
+            Dim Minta As New Regex("<a href=" & Chr(34) & "(.*?)" & Chr(34) & ">")
+            Dim Matches As MatchCollection = Minta.Matches(Kod)
 
             For Each Match As Match In Matches
                 If Match.Groups(1).Value.Contains(".zippyshare.com/") = True Then
                     ' Result links look like /url?q=target&...; keep the part before the first &
                     ' and drop the prefix.
-                    Dim returnString As String = Match.Groups(1).Value.Split("&"c)(0).Replace("/url?q=", "")
-                    ZippyMotor(returnString)
+                    Dim link As String = Match.Groups(1).Value.Split("&"c)(0).Replace("/url?q=", "")
+                    ZippyMotor(link)
                 End If
             Next
 
@@ -59,20 +59,20 @@ Public Class ZippySearch
 
     Private Sub ZippyMotor(ByVal keres As String)
         Dim Kod As String = Functions.WebReq(keres)
-        Dim Tartom As New Regex("<title>(.*?)</title>")
-        Dim Matches As MatchCollection = Tartom.Matches(Kod)
-        Dim Tartom2 As New Regex("" & Chr(34) & ">(.*?)</font>")
-        Dim Matches2 As MatchCollection = Tartom2.Matches(Kod)
+        Dim Minta As New Regex("<title>(.*?)</title>")
+        Dim Matches As MatchCollection = Minta.Matches(Kod)
+        Dim Minta2 As New Regex("" & Chr(34) & ">(.*?)</font>")
+        Dim Matches2 As MatchCollection = Minta2.Matches(Kod)
 
         For Each Match As Match In Matches
             If Match.Groups(1).Value.Contains("Zippyshare") And Match.Groups(1).Value.Contains(".mp3") Then
-                Dim oldString As String = Match.Groups(1).Value.Replace("Zippyshare.com - ", "")
-                If oldString <> "" And oldString <> " " Then
+                Dim cim As String = Match.Groups(1).Value.Replace("Zippyshare.com - ", "")
+                If cim <> "" And cim <> " " Then
                     Dim MB As String = ""
                     For Each Match2 As Match In Matches2
                         ' The last fragment containing " MB" wins; MB stays empty if none matches.
                         If Match2.Groups(1).Value.Contains(" MB") Then
-                            MB = Match2.Groups(1).Value.ToString
+                            MB = Match2.Groups(1).Value
                         End If
                     Next
                     ' Added before the visible entry, so index i in both lists refers to the same
